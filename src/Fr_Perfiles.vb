@@ -1,0 +1,209 @@
+Public Class Fr_Perfiles
+    ''' <summary>
+    ''' The form has no border, so dragging its surface is how it moves. Capture is released first
+    ''' so the system can take the mouse.
+    ''' </summary>
+    Private Sub moverForm()
+        ReleaseCapture()
+        SendMessage(Me.Handle, 274, 61458, 0) ' Mueve el formulario
+    End Sub
+    Sub OnPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+        Dim Fondo As Color = Color.FromArgb(50, 153, 153, 153)
+        With e.Graphics
+            Dim mBrush As SolidBrush = New SolidBrush(Fondo)
+            Dim mPenMedio As Pen = New Pen(mBrush, 3)
+            ' These are translucent 3-pixel lines on the bottom and right edges. At 628 by 497
+            ' they run at y 494 and x 625.
+            .DrawLine(mPenMedio, 0, 0 + (Me.Height - 3), 0 + (Me.Width - 3), 0 + (Me.Height - 3))
+            .DrawLine(mPenMedio, 0 + (Me.Width - 3), 0, 0 + (Me.Width - 3), 0 + (Me.Height - 3))
+        End With
+    End Sub
+    Public Sub Configuracion_GENeral()
+        Cargar_CAmpos()
+        Cargar_Op()
+        Carga_Valores()
+    End Sub
+    Public Sub CArgar_DAtos()
+
+    End Sub
+    ''' <summary>
+    ''' Each item text, braces included, is copied into the stored filter line, so changing it
+    ''' changes what saved profiles contain.
+    ''' </summary>
+    Public Sub Cargar_Op()
+        List_Op.Items.Add("{Igual}")
+        List_Op.Items.Add("{Que Contenga}")
+        List_Op.Items.Add("{Menor Que}")
+        List_Op.Items.Add("{Menor O Igual}")
+        List_Op.Items.Add("{Mayor O Igual}")
+        List_Op.Items.Add("{Mayor Que}")
+        List_Op.Items.Add("{Distinto De}")
+    End Sub
+    Public Sub Sumar_Lista()
+        ' An empty trimmed text sorts before a space, so any blank field stops the add.
+        If Trim(List_Campos.Text) < " " Then Exit Sub
+        If Trim(List_Op.Text) < " " Then Exit Sub
+        If Trim(Cl_ValoR.Text) < " " Then Exit Sub
+        ' Format is field, operator, value, e.g. "Ciudad {Igual} Madrid". The value is kept
+        ' untrimmed.
+        List_Filtro.Items.Add(List_Campos.Text & " " & List_Op.Text & " " & Cl_ValoR.Text)
+    End Sub
+    Public Sub Borrar_Lista()
+        If List_Filtro.SelectedItems.Count > 0 Then
+            ' Removal is by value, so with duplicate lines the first equal one goes, leaving the
+            ' same contents.
+            List_Filtro.Items.Remove(List_Filtro.SelectedItem)
+        End If
+    End Sub
+    Public Sub Grabar_VAlores()
+        If Trim(Cl_Perfil.Text) < " " Then
+            MsgError(200, "")
+            Exit Sub
+        End If
+        Dim Fic As String = Direc & "\List\" & Trim(Cl_Perfil.Text) & ".pfl"
+        ' The old file is deleted first so the saved file holds only the current lines. A failed
+        ' delete is ignored.
+        If Dir(Fic, 32) <> "" Then
+            On Error Resume Next
+            Kill(Fic)
+            On Error GoTo 0
+        End If
+        ' Keys run C0, C1 and onward. With no lines, nothing is written after the delete.
+        For Recorrido As Integer = 0 To List_Filtro.Items.Count - 1
+            XML_Save(Fic, "Filtro", "C" & Trim(Recorrido), List_Filtro.Items(Recorrido).ToString)
+        Next
+        Close()
+    End Sub
+    Public Sub Carga_Valores()
+        If Trim(FicheroPErfiles) < " " Then Exit Sub
+        Dim Fic As String = Direc & "\List\" & FicheroPErfiles & ".pfl"
+        Cl_Perfil.Text = Trim(FicheroPErfiles)
+        Lbl_Perfil.Visible = False
+        List_Filtro.Items.Clear()
+        Dim Dat As String = ""
+        ' Keys C0 to C100 are read and blanks skipped. A gap does not stop loading, but lines past
+        ' the 101st are never loaded.
+        For Recorrido As Integer = 0 To 100
+            Dat = XML_Read(Fic, "Filtro", "C" & Trim(Recorrido))
+            If Trim(Dat) > " " Then List_Filtro.Items.Add(Dat)
+        Next
+    End Sub
+    Public Sub Borrar_Perfil()
+        ' The file is the one named in the text box, which may differ from the profile loaded. A
+        ' missing file does nothing.
+        Dim Fic As String = Direc & "\List\" & Trim(Cl_Perfil.Text) & ".pfl"
+        If Dir(Fic, 32) <> "" Then
+            If MsgError(10, "") Then
+                On Error Resume Next
+                Kill(Fic)
+                On Error GoTo 0
+                ' The dialog closes only after a confirmed delete.
+                Close()
+            End If
+        End If
+    End Sub
+    Public Sub New()
+        InitializeComponent()
+        ' This OnPaint takes sender and event args, so it is wired to Paint rather than overriding
+        ' the base method.
+        AddHandler Me.Paint, AddressOf OnPaint
+    End Sub
+
+    ''' <summary>
+    ''' KeyPreview is on, so Escape closes the dialog from any control.
+    ''' </summary>
+    Private Sub Fr_CuentaEmail_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+        Select Case e.KeyChar
+            Case Chr(27)
+                Close()
+        End Select
+    End Sub
+
+    Private Sub Fr_CuentaEmail_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Configuracion_GENeral()
+    End Sub
+
+    Private Sub BotSalir_Click(sender As Object, e As EventArgs) Handles BotSalir.Click
+        Close()
+    End Sub
+
+    Private Sub Bot_Cancelar_Click(sender As Object, e As EventArgs) Handles Bot_Cancelar.Click
+        Close()
+    End Sub
+
+    Private Sub Fr_CuentaEmail_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+        If e.Button = Windows.Forms.MouseButtons.Left Then moverForm()
+    End Sub
+
+    ''' <summary>
+    ''' Each caption label is a placeholder over its box. It hides on focus and shows again on
+    ''' leaving only when the box is blank.
+    ''' </summary>
+    Private Sub Cl_Perfil_GotFocus(sender As Object, e As EventArgs) Handles Cl_Perfil.GotFocus
+        Lbl_Perfil.Visible = False
+    End Sub
+
+    Private Sub Cl_Perfil_LostFocus(sender As Object, e As EventArgs) Handles Cl_Perfil.LostFocus
+        If Trim(Cl_Perfil.Text) < " " Then Lbl_Perfil.Visible = True
+    End Sub
+
+    Private Sub Cl_Perfil_TextChanged(sender As Object, e As EventArgs) Handles Cl_Perfil.TextChanged
+
+    End Sub
+
+    Private Sub List_Campos_GotFocus(sender As Object, e As EventArgs) Handles List_Campos.GotFocus
+        Lbl_Campos.Visible = False
+    End Sub
+
+    Private Sub List_Campos_LostFocus(sender As Object, e As EventArgs) Handles List_Campos.LostFocus
+        If Trim(List_Campos.Text) < " " Then Lbl_Campos.Visible = True
+    End Sub
+
+    Private Sub Lbl_Perfil_Click(sender As Object, e As EventArgs) Handles Lbl_Perfil.Click
+        Cl_Perfil.Focus()
+    End Sub
+
+    Private Sub Lbl_Campos_Click(sender As Object, e As EventArgs) Handles Lbl_Campos.Click
+        List_Campos.Focus()
+    End Sub
+
+    Private Sub Lbl_OP_Click(sender As Object, e As EventArgs) Handles Lbl_OP.Click
+        List_Op.Focus()
+    End Sub
+
+    Private Sub List_Op_GotFocus(sender As Object, e As EventArgs) Handles List_Op.GotFocus
+        Lbl_OP.Visible = False
+    End Sub
+
+    Private Sub List_Op_LostFocus(sender As Object, e As EventArgs) Handles List_Op.LostFocus
+        If Trim(List_Op.Text) < " " Then Lbl_OP.Visible = True
+    End Sub
+
+    Private Sub LBl_VAlor_Click(sender As Object, e As EventArgs) Handles LBl_VAlor.Click
+        Cl_ValoR.Focus()
+    End Sub
+
+    Private Sub Cl_ValoR_GotFocus(sender As Object, e As EventArgs) Handles Cl_ValoR.GotFocus
+        LBl_VAlor.Visible = False
+    End Sub
+
+    Private Sub Cl_ValoR_LostFocus(sender As Object, e As EventArgs) Handles Cl_ValoR.LostFocus
+        If Trim(Cl_ValoR.Text) < " " Then LBl_VAlor.Visible = True
+    End Sub
+
+    Private Sub Bot_ADd_Click(sender As Object, e As EventArgs) Handles Bot_ADd.Click
+        Sumar_Lista()
+    End Sub
+
+    Private Sub Bot_Grabar_Click(sender As Object, e As EventArgs) Handles Bot_Grabar.Click
+        Grabar_VAlores()
+    End Sub
+
+    Private Sub Bot_Kill_Click(sender As Object, e As EventArgs) Handles Bot_Kill.Click
+        Borrar_Lista()
+    End Sub
+
+    Private Sub BoT_Borrar_Click(sender As Object, e As EventArgs) Handles BoT_Borrar.Click
+        Borrar_Perfil()
+    End Sub
+End Class
