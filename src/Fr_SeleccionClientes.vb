@@ -122,8 +122,8 @@ Public Class Fr_SeleccionClientes
                 ' The rule number is padded to three digits, so rule 7 is logged as "AFI000007".
                 Informe_Email.Add("AFI000" & i.ToString("000") & " Perfil Filtro: " & cadena2)
             Else
-                '-- Sino hay filtro nos los enviamo todos
-                Return True
+                '-- La primera línea vacía termina el perfil
+                Exit For
             End If
         Next
 
@@ -259,6 +259,47 @@ Public Class Fr_SeleccionClientes
                 Me.GetNextControl(sender, True).Focus()
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the invoices dated from ClDfecha to ClHFecha, one row per invoice, leaving out the
+    ''' clients that the chosen profile rejects. A row without "@" in its email or whose PDF file
+    ''' does not exist shows "Error: (…)" in that cell and gets a background other than white.
+    ''' </summary>
+    Public Sub BuscarDAtos()
+        Dim Facturas As New NSNFileControL.NSFile
+        Dim Clientes As New NSNFileControL.NSFile
+        ListaClientes.Items.Clear()
+        Clientes.OpenFile(Direc & "\ges10" & Comun & ".nsd", Direc)
+        Facturas.OpenFile(Direc & "\facturas" & Comun & ".nsd", Direc)
+        Facturas.Filter("fecha >= " & ClDfecha.Text & " and fecha <= " & ClHFecha.Text)
+        Facturas.MoveFirst()
+        Do While Facturas.EOF = False
+            Dim Codigo As String = Trim(Facturas.Fields("codigo"))
+            If Filtrar_Emails(Codigo) Then
+                Clientes.Filter("codigo = " & Codigo)
+                Dim Nombre As String = "", Email As String = ""
+                If Clientes.RecordCount > 0 Then
+                    Nombre = Trim(Clientes.Fields("nombre"))
+                    Email = Trim(Clientes.Fields("email"))
+                End If
+                Dim Pdf As String = IO.Path.Combine(Direc, Trim(Facturas.Fields("pdf")))
+                Dim Fila As ListViewItem = ListaClientes.Items.Add(Codigo)
+                Fila.BackColor = Color.White
+                If InStr(Email, "@") = 0 Then
+                    Email = "Error: (" & Email & ")"
+                    Fila.BackColor = Color.MistyRose
+                End If
+                If Not IO.File.Exists(Pdf) Then
+                    Pdf = "Error: (" & Pdf & ")"
+                    Fila.BackColor = Color.MistyRose
+                End If
+                Fila.SubItems.AddRange(New String() {Nombre, Trim(Facturas.Fields("fecha")), Trim(Facturas.Fields("documento")), Email, Pdf})
+            End If
+            Facturas.MoveNext()
+        Loop
+        Facturas.CloseDB()
+        Clientes.CloseDB()
     End Sub
 
     Public Sub Configuracion_General()
