@@ -23,6 +23,15 @@ Public Class Fr_Perfiles
         Cargar_Op()
         Carga_Valores()
     End Sub
+    ''' <summary>
+    ''' Lists the field names of the clients table, which the profile lines test.
+    ''' </summary>
+    Public Sub Cargar_CAmpos()
+        Dim Tabla As New NSNFileControL.NSFile
+        Tabla.OpenFile(Direc & "\ges10" & Comun & ".nsd", Direc)
+        List_Campos.Items.AddRange(Tabla.FieldNames())
+        Tabla.CloseDB()
+    End Sub
     Public Sub CArgar_DAtos()
 
     End Sub
