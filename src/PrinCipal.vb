@@ -71,9 +71,9 @@ Public Class PrinCipal
         Dim di_eml As New IO.DirectoryInfo(Direc & "\list")
         ListRTF.Items.Clear()
         ' Substring at the InStrRev position keeps only the file name. InStrRev is 1-based, which
-        ' equals the 0-based index just after the last "\".
+        ' equals the 0-based index just after the last path separator.
         For Each fic As String In My.Computer.FileSystem.GetFiles(Direc & "\list\", FileIO.SearchOption.SearchAllSubDirectories, "*.eml")
-            ListRTF.Items.Add(fic.ToString.Substring((InStrRev(fic.ToString, "\")) + 0))
+            ListRTF.Items.Add(fic.ToString.Substring((InStrRev(fic.ToString, IO.Path.DirectorySeparatorChar)) + 0))
         Next
 
 
@@ -265,10 +265,10 @@ Public Class PrinCipal
             _MSG.From = New MailAddress(CorreoCuenta, CorreoCuenta, System.Text.Encoding.UTF8)
             _MSG.Subject = LBL_Asunto.ToString
             Dim Ico_html As AlternateView = AlternateView.CreateAlternateViewFromString(FicheroHTML(Contador_Mails - 1), Nothing, System.Net.Mime.MediaTypeNames.Text.Html)
-            ' Folder of the HTML file, including the trailing backslash. Image names in LinIMg are
+            ' Folder of the HTML file, including the trailing separator. Image names in LinIMg are
             ' relative to it and are turned from URL form into Windows paths ("/" becomes "\",
             ' "%20" becomes a space).
-            Dim myDir As String = Mid(LBL_FicheroHTML, 1, InStrRev(LBL_FicheroHTML, "\"))
+            Dim myDir As String = Mid(LBL_FicheroHTML, 1, InStrRev(LBL_FicheroHTML, IO.Path.DirectorySeparatorChar))
             Dim otroDir As String = ""
             For idir As Integer = 1 To LinIMg.Count
                 otroDir = myDir & LinIMg.Item(idir).ToString
@@ -277,6 +277,7 @@ Public Class PrinCipal
                 If Dir(otroDir, FileAttribute.Archive) = "" Then
                     MsgError(5, "")
                     RaiseEvent FinalizadoEmail()
+                    Exit Sub
                 End If
                 ' Images are attached in LinIMg order with ContentId imagen1, imagen2 and so on,
                 ' starting at 1. The HTML can then refer to them as cid:imagenN. Every image is
@@ -418,11 +419,24 @@ Public Class PrinCipal
         Next
         Return 0
     End Function
+    ''' <summary>
+    ''' Reads the template's HTML file, fills LinIMg afresh with the local images that it names, in
+    ''' order, and returns the HTML with each of them pointing at cid:imagen1, cid:imagen2 and so on.
+    ''' </summary>
+    Public Function FicheroHTML(ByVal Indice As Long) As String
+        LinIMg.Clear()
+        Return Regex.Replace(File.ReadAllText(LBL_FicheroHTML), "(<img\b[^>]*?\bsrc\s*=\s*[""']?)([^""'\s>]+)",
+            Function(M As Match) As String
+                If Regex.IsMatch(M.Groups(2).Value, "^(https?|cid|data):", RegexOptions.IgnoreCase) Then Return M.Value
+                LinIMg.Add(M.Groups(2).Value)
+                Return M.Groups(1).Value & "cid:imagen" & LinIMg.Count
+            End Function, RegexOptions.IgnoreCase)
+    End Function
     Public Sub Cargar_Perfiles()
         Dim FPE As String = ""
         List_Perfil.Items.Clear()
         For Each Perfil As String In My.Computer.FileSystem.GetFiles(Direc & "\list\", FileIO.SearchOption.SearchAllSubDirectories, "*.pfl")
-            FPE = Perfil.ToString.Substring((InStrRev(Perfil.ToString, "\")) + 0)
+            FPE = Perfil.ToString.Substring((InStrRev(Perfil.ToString, IO.Path.DirectorySeparatorChar)) + 0)
             FPE = Replace(FPE, ".pfl", "")
             List_Perfil.Items.Add(FPE)
         Next
@@ -881,6 +895,7 @@ Public Class PrinCipal
         FicheroPErfiles = ""
         Fr_Perfiles.ShowDialog()
         Fr_Perfiles = Nothing
+        Cargar_Perfiles()
     End Sub
     Private Sub Bot_Perfil_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Perfil_Edit.Click
         If List_Perfil.SelectedIndex < 0 Then Exit Sub
