@@ -390,8 +390,9 @@ Public Class PrinCipal
         If ListaPlantillaEmailCount > 0 Then
             FicheroRTFToModif = ListaPlantillaEmailString
 
-            ' The name is lowercased first so an upper-case ".EML" is removed as well.
-            FicheroRTFToModif = Replace(LCase(FicheroRTFToModif), ".eml", "")
+            ' The extension is removed whatever its case, and the name keeps its own case, which a
+            ' case-sensitive file system needs.
+            FicheroRTFToModif = Replace(FicheroRTFToModif, ".eml", "", Compare:=CompareMethod.Text)
         End If
         If Trim(FicheroRTFToModif) < " " Then
             Return 1
@@ -879,7 +880,7 @@ Public Class PrinCipal
         If ListRTF.SelectedItems.Count <= 0 Then Exit Sub
 
         FicheroRTFToModif = ListRTF.SelectedItem.ToString
-        FicheroRTFToModif = Replace(LCase(FicheroRTFToModif), ".eml", "")
+        FicheroRTFToModif = Replace(FicheroRTFToModif, ".eml", "", Compare:=CompareMethod.Text)
 
         ED = New Fr_HtmlDesiGn
         ED.ShowDialog()
