@@ -1,0 +1,128 @@
+Imports netDumbster.smtp
+
+''' <summary>
+''' A copy of the sample company of stubs/ in a folder of its own, the main window opened on it as
+''' the program opens it, and an SMTP server on this machine for its sends.
+''' </summary>
+Public Class Empresa
+    Implements IDisposable
+
+    Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "norvono-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Smtp As SimpleSmtpServer = SimpleSmtpServer.Start(0)
+    Public ReadOnly Dialogos As New Dialogos
+    Public Principal As PrinCipal
+
+    Public Sub New()
+        Dim Muestra As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "empresa")
+        ' cp keeps the link List -> list as a link.
+        Process.Start("cp", "-r """ & Muestra & """ """ & Carpeta & """").WaitForExit()
+        File.WriteAllText(Path.Combine(Carpeta, "empresas.txt"), "0;.;01;Empresa de Prueba" & vbLf)
+        Environment.SetEnvironmentVariable("NSG_EMPRESAS", Path.Combine(Carpeta, "empresas.txt"))
+        Informe_Email.Clear()
+    End Sub
+
+    ''' <summary>Writes emaildat.con with one account on the test's SMTP server.</summary>
+    Public Sub Cuenta(ByVal DestinatariosxEmail As Integer)
+        Dim Fichero As String = Path.Combine(Carpeta, "emaildat.con")
+        For Each Par As String() In {({"Cuenta0", "envios@norvo.test"}), ({"Host0", "127.0.0.1"}), ({"Puerto0", Smtp.Configuration.Port.ToString()}),
+                                     ({"EmailxMinuto0", "1000"}), ({"DestinatariosxEmail0", DestinatariosxEmail.ToString()})}
+            XML_Save(Fichero, "Mailing", Par(0), Par(1))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Writes list\NAME.eml: an HTML file that links a local image whose name holds a space, and one
+    ''' attachment.
+    ''' </summary>
+    Public Function Plantilla(ByVal Nombre As String, ByVal Facturas As Boolean) As String
+        Directory.CreateDirectory(Path.Combine(Carpeta, "html", "img"))
+        Dim Html As String = Path.Combine(Carpeta, "html", "promo.htm")
+        File.WriteAllText(Html, "<html><body><p>Ofertas</p><img src=""img/logo%201.png""><img src=""http://example.com/x.png""></body></html>")
+        File.WriteAllBytes(Path.Combine(Carpeta, "html", "img", "logo 1.png"), {137, 80, 78, 71})
+        Dim Adjunto As String = Path.Combine(Carpeta, "tarifas.txt")
+        File.WriteAllText(Adjunto, "Tarifas")
+        Dim Eml As String = Path.Combine(Carpeta, "list", Nombre & ".eml")
+        XML_Save(Eml, "Email", "FicheroHTML", Html)
+        XML_Save(Eml, "Email", "AsuntoHTML", "Ofertas de " & Nombre)
+        XML_Save(Eml, "Email", "FacturasPeriodicas", If(Facturas, "1", "0"))
+        XML_Save(Eml, "Email", "fichero0", Adjunto)
+        Return Html
+    End Function
+
+    ''' <summary>Opens the main window on the company, as the program's start does.</summary>
+    Public Function Abrir() As PrinCipal
+        Principal = New PrinCipal
+        Principal.Show()
+        Application.DoEvents()
+        Return Principal
+    End Function
+
+    ''' <summary>Presses Bot_Email with the given template and profile and waits for the run's end.</summary>
+    Public Sub Enviar(ByVal Plantilla As String, ByVal Perfil As String)
+        Principal.ListRTF.SelectedItem = Plantilla & ".eml"
+        Principal.List_Perfil.Text = Perfil
+        Principal.Bot_Email.PerformClick()
+        Dim Limite As Date = Date.Now.AddSeconds(30)
+        Do While (Principal.Timer_Email.Enabled OrElse Dialogos.Abiertos > 0) AndAlso Date.Now < Limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>The addresses each received message went to, sorted, one string per message.</summary>
+    Public Function Recibidos() As List(Of String)
+        Return Smtp.ReceivedEmail.Select(Function(M) String.Join(",", M.ToAddresses.Select(Function(A) A.ToString()).OrderBy(Function(A) A))).OrderBy(Function(S) S).ToList()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Principal IsNot Nothing Then Principal.Dispose()
+        Dialogos.Dispose()
+        Smtp.Stop()
+        Directory.Delete(Carpeta, True)
+    End Sub
+End Class
+
+''' <summary>
+''' Answers the dialogs the code shows while a test runs: FR_MsgBox is answered Si or Aceptar and its
+''' text kept; a form given an action gets that action; any other dialog is closed.
+''' </summary>
+Public Class Dialogos
+    Implements IDisposable
+
+    Public ReadOnly Mensajes As New List(Of String)
+    Public Si As Boolean = True
+    Public ReadOnly Acciones As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly Vistos As New HashSet(Of Form)
+    Private WithEvents Reloj As New Timer With {.Interval = 50, .Enabled = True}
+
+    Public Sub Al(Of T As Form)(ByVal Accion As Action(Of T))
+        Acciones(GetType(T)) = Sub(F) Accion(CType(F, T))
+    End Sub
+
+    Public ReadOnly Property Abiertos As Integer
+        Get
+            Return Application.OpenForms.Cast(Of Form)().Count(Function(F) F.Modal)
+        End Get
+    End Property
+
+    Private Sub Reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Reloj.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not F.Modal OrElse Not Vistos.Add(F) Then Continue For
+            Dim Accion As Action(Of Form) = Nothing
+            If TypeOf F Is FR_MsgBox Then
+                Dim Caja As FR_MsgBox = CType(F, FR_MsgBox)
+                Mensajes.Add(Caja.Lbl_MsgBox.Text)
+                Dim Boton As Button = If(Caja.Bot_Si.Visible, If(Si, Caja.Bot_Si, Caja.Bot_No), Caja.Bot_ACeptar)
+                Accion = Sub(X) Boton.PerformClick()
+            ElseIf Not Acciones.TryGetValue(F.GetType(), Accion) Then
+                Mensajes.Add(F.GetType().Name)
+                Accion = Sub(X) X.Close()
+            End If
+            F.BeginInvoke(Accion, F)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Reloj.Dispose()
+    End Sub
+End Class
