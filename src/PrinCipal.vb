@@ -264,6 +264,9 @@ Public Class PrinCipal
             ' The sender display name is the address itself.
             _MSG.From = New MailAddress(CorreoCuenta, CorreoCuenta, System.Text.Encoding.UTF8)
             _MSG.Subject = LBL_Asunto.ToString
+            ' .NET reads an unset body as "", Mono as Nothing, and then sends the HTML view alone,
+            ' without its linked images; an empty body gives both the same message.
+            _MSG.Body = ""
             Dim Ico_html As AlternateView = AlternateView.CreateAlternateViewFromString(FicheroHTML(Contador_Mails - 1), Nothing, System.Net.Mime.MediaTypeNames.Text.Html)
             ' Folder of the HTML file, including the trailing separator. Image names in LinIMg are
             ' relative to it and are turned from URL form into Windows paths ("/" becomes "\",
