@@ -1,14 +1,14 @@
-Imports netDumbster.smtp
-
 ''' <summary>
 ''' A copy of the sample company of stubs/ in a folder of its own, the main window opened on it as
-''' the program opens it, and an SMTP server on this machine for its sends.
+''' the program opens it, and an SMTP server on this machine for its sends: Debian's aiosmtpd, which
+''' keeps each message in a Maildir with its envelope's recipients as X-RcptTo.
 ''' </summary>
 Public Class Empresa
     Implements IDisposable
 
     Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "norvono-" & Guid.NewGuid().ToString("N"))
-    Public ReadOnly Smtp As SimpleSmtpServer = SimpleSmtpServer.Start(0)
+    Public ReadOnly Puerto As Integer = PuertoLibre()
+    Private ReadOnly Smtp As Process
     Public ReadOnly Dialogos As New Dialogos
     Public Principal As PrinCipal
 
@@ -19,12 +19,30 @@ Public Class Empresa
         File.WriteAllText(Path.Combine(Carpeta, "empresas.txt"), "0;.;01;Empresa de Prueba" & vbLf)
         Environment.SetEnvironmentVariable("NSG_EMPRESAS", Path.Combine(Carpeta, "empresas.txt"))
         Informe_Email.Clear()
+        Smtp = Process.Start("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & Puerto & " -c aiosmtpd.handlers.Mailbox """ & Path.Combine(Carpeta, "buzon") & """")
+        Dim Limite As Date = Date.Now.AddSeconds(20)
+        Do
+            Try
+                Using Prueba As New Net.Sockets.TcpClient("127.0.0.1", Puerto)
+                End Using
+                Exit Do
+            Catch ex As Net.Sockets.SocketException When Date.Now < Limite
+                Threading.Thread.Sleep(100)
+            End Try
+        Loop
     End Sub
+
+    Private Shared Function PuertoLibre() As Integer
+        Dim Escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Escucha.Start()
+        PuertoLibre = CType(Escucha.LocalEndpoint, Net.IPEndPoint).Port
+        Escucha.Stop()
+    End Function
 
     ''' <summary>Writes emaildat.con with one account on the test's SMTP server.</summary>
     Public Sub Cuenta(ByVal DestinatariosxEmail As Integer)
         Dim Fichero As String = Path.Combine(Carpeta, "emaildat.con")
-        For Each Par As String() In {({"Cuenta0", "envios@norvo.test"}), ({"Host0", "127.0.0.1"}), ({"Puerto0", Smtp.Configuration.Port.ToString()}),
+        For Each Par As String() In {({"Cuenta0", "envios@norvo.test"}), ({"Host0", "127.0.0.1"}), ({"Puerto0", Puerto.ToString()}),
                                      ({"EmailxMinuto0", "1000"}), ({"DestinatariosxEmail0", DestinatariosxEmail.ToString()})}
             XML_Save(Fichero, "Mailing", Par(0), Par(1))
         Next
@@ -69,15 +87,17 @@ Public Class Empresa
         Loop
     End Sub
 
-    ''' <summary>The addresses each received message went to, sorted, one string per message.</summary>
-    Public Function Recibidos() As List(Of String)
-        Return Smtp.ReceivedEmail.Select(Function(M) String.Join(",", M.ToAddresses.Select(Function(A) A.ToString()).OrderBy(Function(A) A))).OrderBy(Function(S) S).ToList()
+    ''' <summary>The messages the SMTP server received, as they arrived.</summary>
+    Public Function Correos() As String()
+        Dim Buzon As String = Path.Combine(Carpeta, "buzon", "new")
+        If Not Directory.Exists(Buzon) Then Return {}
+        Return Directory.GetFiles(Buzon).Select(Function(F) File.ReadAllText(F)).ToArray()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Principal IsNot Nothing Then Principal.Dispose()
         Dialogos.Dispose()
-        Smtp.Stop()
+        Smtp.Kill()
         Directory.Delete(Carpeta, True)
     End Sub
 End Class
