@@ -69,6 +69,12 @@ Public Class Fr_Informe
     End Sub
     Private Sub ClHFecha_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ClHFecha.KeyDown
         MoverFoco(sender, e)
+        ' Mono's MaskedTextBox raises no KeyPress, so Enter is taken here, and its KeyPress is
+        ' suppressed where one would follow.
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            BuscarDAtos()
+        End If
     End Sub
     Private Sub ClDfecha_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClDfecha.GotFocus
         ' Selects the whole date so typing replaces it.

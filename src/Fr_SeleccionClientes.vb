@@ -46,6 +46,12 @@ Public Class Fr_SeleccionClientes
     End Sub
     Private Sub ClHFecha_KeyDown(sender As Object, e As KeyEventArgs) Handles ClHFecha.KeyDown
         MoverFoco(sender, e)
+        ' Mono's MaskedTextBox raises no KeyPress, so Enter is taken here, and its KeyPress is
+        ' suppressed where one would follow.
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            BuscarDAtos()
+        End If
     End Sub
 
     Private Sub ClDfecha_GotFocus(sender As Object, e As EventArgs) Handles ClDfecha.GotFocus
