@@ -52,7 +52,7 @@ Public Class Empresa
     ''' Writes list\NAME.eml: an HTML file that links a local image whose name holds a space, and one
     ''' attachment.
     ''' </summary>
-    Public Function Plantilla(ByVal Nombre As String, ByVal Facturas As Boolean) As String
+    Public Sub Plantilla(ByVal Nombre As String, ByVal Facturas As Boolean)
         Directory.CreateDirectory(Path.Combine(Carpeta, "html", "img"))
         Dim Html As String = Path.Combine(Carpeta, "html", "promo.htm")
         File.WriteAllText(Html, "<html><body><p>Ofertas</p><img src=""img/logo%201.png""><img src=""http://example.com/x.png""></body></html>")
@@ -64,8 +64,7 @@ Public Class Empresa
         XML_Save(Eml, "Email", "AsuntoHTML", "Ofertas de " & Nombre)
         XML_Save(Eml, "Email", "FacturasPeriodicas", If(Facturas, "1", "0"))
         XML_Save(Eml, "Email", "fichero0", Adjunto)
-        Return Html
-    End Function
+    End Sub
 
     ''' <summary>Opens the main window on the company, as the program's start does.</summary>
     Public Function Abrir() As PrinCipal
@@ -110,7 +109,6 @@ Public Class Dialogos
     Implements IDisposable
 
     Public ReadOnly Mensajes As New List(Of String)
-    Public Si As Boolean = True
     Public ReadOnly Acciones As New Dictionary(Of Type, Action(Of Form))
     Private ReadOnly Vistos As New HashSet(Of Form)
     Private WithEvents Reloj As New Timer With {.Interval = 50, .Enabled = True}
@@ -132,7 +130,7 @@ Public Class Dialogos
             If TypeOf F Is FR_MsgBox Then
                 Dim Caja As FR_MsgBox = CType(F, FR_MsgBox)
                 Mensajes.Add(Caja.Lbl_MsgBox.Text)
-                Dim Boton As Button = If(Caja.Bot_Si.Visible, If(Si, Caja.Bot_Si, Caja.Bot_No), Caja.Bot_ACeptar)
+                Dim Boton As Button = If(Caja.Bot_Si.Visible, Caja.Bot_Si, Caja.Bot_ACeptar)
                 Accion = Sub(X) Boton.PerformClick()
             ElseIf Not Acciones.TryGetValue(F.GetType(), Accion) Then
                 Mensajes.Add(F.GetType().Name)

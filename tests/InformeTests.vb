@@ -19,7 +19,6 @@ Public Class InformeTests
                         F.BuscarDAtos()
                         Tandas(Rango(1)) = F.List_Perfil.Items.Cast(Of String)().ToArray()
                     Next
-                    F.BuscarDAtos()
                     F.ClHFecha.Text = Hoy
                     F.BuscarDAtos()
                     F.List_Perfil.SelectedIndex = 0
