@@ -3,7 +3,6 @@
 ' each further line one record, values separated by tabs; "\t", "\n", "\r" and "\\" stand for a
 ' tab, a line feed, a carriage return and a backslash inside a value.
 Imports System.Globalization
-Imports System.IO
 Imports System.Text.RegularExpressions
 
 Namespace NSNFileControL
