@@ -290,7 +290,7 @@ Public Class Fr_SeleccionClientes
                     Email = Trim(Clientes.Fields("email"))
                 End If
                 Dim Pdf As String = IO.Path.Combine(Direc, Trim(Facturas.Fields("pdf")))
-                Dim Fila As ListViewItem = ListaClientes.Items.Add(Codigo)
+                Dim Fila As New ListViewItem(Codigo)
                 Fila.BackColor = Color.White
                 If InStr(Email, "@") = 0 Then
                     Email = "Error: (" & Email & ")"
@@ -301,6 +301,8 @@ Public Class Fr_SeleccionClientes
                     Fila.BackColor = Color.MistyRose
                 End If
                 Fila.SubItems.AddRange(New String() {Nombre, Trim(Facturas.Fields("fecha")), Trim(Facturas.Fields("documento")), Email, Pdf})
+                ' The row goes into the list whole, since a sorter set by a column click compares it as it is added.
+                ListaClientes.Items.Add(Fila)
             End If
             Facturas.MoveNext()
         Loop

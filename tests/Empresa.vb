@@ -124,6 +124,8 @@ Public Class Dialogos
     End Property
 
     Private Sub Reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Reloj.Tick
+        ' A form shown again after it closed is answered again.
+        Vistos.IntersectWith(Application.OpenForms.Cast(Of Form)())
         For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not F.Modal OrElse Not Vistos.Add(F) Then Continue For
             Dim Accion As Action(Of Form) = Nothing
@@ -136,7 +138,14 @@ Public Class Dialogos
                 Mensajes.Add(F.GetType().Name)
                 Accion = Sub(X) X.Close()
             End If
-            F.BeginInvoke(Accion, F)
+            ' A dialog whose action fails is closed all the same, and the test goes on to its asserts.
+            F.BeginInvoke(New Action(Sub()
+                                         Try
+                                             Accion(F)
+                                         Catch
+                                             F.Close()
+                                         End Try
+                                     End Sub))
         Next
     End Sub
 

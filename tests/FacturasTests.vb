@@ -31,6 +31,30 @@ Public Class FacturasTests
     End Sub
 
     <Fact>
+    Public Sub TrasOrdenarPorUnaColumnaOtraBusquedaDaLasFilasEnterasYOrdenadas()
+        Using E As New Empresa
+            E.Cuenta(5)
+            E.Plantilla("Facturas", True)
+            E.Abrir()
+            Dim Filas As String() = Nothing
+            E.Dialogos.Al(Of Fr_SeleccionClientes)(
+                Sub(F)
+                    F.ClDfecha.Text = "01/11/26"
+                    F.ClHFecha.Text = "30/11/26"
+                    F.BuscarDAtos()
+                    ' A click on the header "Nombre".
+                    GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ListaClientes, {New ColumnClickEventArgs(1)})
+                    F.ClHFecha.Text = "31/12/26"
+                    F.BuscarDAtos()
+                    Filas = F.ListaClientes.Items.Cast(Of ListViewItem)().Select(Function(I) I.SubItems.Count & " " & I.Text & " " & I.SubItems(1).Text).ToArray()
+                    F.CanCelar.PerformClick()
+                End Sub)
+            E.Enviar("Facturas", "(Sin Perfil)")
+            Assert.Equal({"6 0003 Construcciones Ciria", "6 0004 Distribuciones Duero", "6 0001 Ferretería Alba", "6 0001 Ferretería Alba", "6 0002 Talleres Bravo"}, Filas)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CancelarNoEnviaNada()
         Using E As New Empresa
             E.Cuenta(5)
