@@ -962,7 +962,7 @@ Public Class PrinCipal
         If TestEmailFrasClientes() = True Then
             TheEnd = 0
             Fr_SeleccionClientes.ShowDialog()
-            Fr_Informe = Nothing
+            Fr_SeleccionClientes = Nothing
             If TheEnd = -1 Then
                 TheEnd = 0
                 Exit Sub

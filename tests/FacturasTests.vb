@@ -55,6 +55,34 @@ Public Class FacturasTests
     End Sub
 
     <Fact>
+    Public Sub UnSegundoEnvioPeriodicoEmpiezaSinLaSeleccionAnterior()
+        Using E As New Empresa
+            E.Cuenta(5)
+            E.Plantilla("Facturas", True)
+            E.Abrir()
+            E.Dialogos.Al(Of Fr_SeleccionClientes)(
+                Sub(F)
+                    F.ClDfecha.Text = "01/11/26"
+                    F.ClHFecha.Text = "30/11/26"
+                    F.BuscarDAtos()
+                    F.BoTMarcar.PerformClick()
+                    F.Aceptar.PerformClick()
+                End Sub)
+            E.Enviar("Facturas", "(Sin Perfil)")
+            Dim Filas As Integer = -1
+            E.Dialogos.Al(Of Fr_SeleccionClientes)(
+                Sub(F)
+                    Filas = F.ListaClientes.Items.Cast(Of ListViewItem)().Count(Function(I) I.Text <> "")
+                    F.Aceptar.PerformClick()
+                End Sub)
+            E.Enviar("Facturas", "(Sin Perfil)")
+            Assert.Equal(0, Filas)
+            Assert.StartsWith("No existen correos", E.Dialogos.Mensajes.Last())
+            Assert.Equal(2, E.Correos().Length)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CancelarNoEnviaNada()
         Using E As New Empresa
             E.Cuenta(5)
