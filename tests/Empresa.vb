@@ -14,8 +14,10 @@ Public Class Empresa
 
     Public Sub New()
         Dim Muestra As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "empresa")
-        ' cp keeps the link List -> list as a link.
-        Process.Start("cp", "-r """ & Muestra & """ """ & Carpeta & """").WaitForExit()
+        ' Only the files that git tracks, so that what a start saved there stays out; cp keeps the
+        ' link List -> list as a link.
+        Directory.CreateDirectory(Carpeta)
+        Process.Start("sh", "-c ""cd '" & Muestra & "' && git ls-files -z | xargs -0 cp -P --parents -t '" & Carpeta & "'""").WaitForExit()
         File.WriteAllText(Path.Combine(Carpeta, "empresas.txt"), "0;.;01;Empresa de Prueba" & vbLf)
         Environment.SetEnvironmentVariable("NSG_EMPRESAS", Path.Combine(Carpeta, "empresas.txt"))
         Informe_Email.Clear()
