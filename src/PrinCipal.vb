@@ -866,7 +866,7 @@ Public Class PrinCipal
     Private Sub Bot_Cuentas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Cuentas.Click
         Dim NCuenta As New Fr_CuentaEmail
         NCuenta.ShowDialog()
-        NCuenta = Nothing
+        NCuenta.Dispose()
         Cargar_Cuenta()
     End Sub
 
@@ -874,7 +874,7 @@ Public Class PrinCipal
         FicheroRTFToModif = ""
         Dim ED As New Fr_HtmlDesiGn
         ED.ShowDialog()
-        ED = Nothing
+        ED.Dispose()
         Carga_Datos()
     End Sub
 
@@ -887,7 +887,7 @@ Public Class PrinCipal
 
         ED = New Fr_HtmlDesiGn
         ED.ShowDialog()
-        ED = Nothing
+        ED.Dispose()
 
     End Sub
 

@@ -19,8 +19,10 @@ Public Class InicioTests
     Public Sub UnaCuentaAnadidaYGuardadaLaLeeLaVentanaPrincipal()
         Using E As New Empresa
             Dim P As PrinCipal = E.Abrir()
+            Dim Dialogo As Form = Nothing
             E.Dialogos.Al(Of Fr_CuentaEmail)(
                 Sub(F)
+                    Dialogo = F
                     For Each Correo As String In {"borrar@norvo.test", "ventas@norvo.test"}
                         F.Cl_Email.Text = Correo
                         F.Cl_HosT.Text = "127.0.0.1"
@@ -34,6 +36,8 @@ Public Class InicioTests
                     F.Bot_Aceptar.PerformClick()
                 End Sub)
             P.Bot_Cuentas.PerformClick()
+            ' A dialog left undisposed is finalized later, and on Mono that can end the process.
+            Assert.True(Dialogo.IsDisposed)
             Assert.Equal({"ventas@norvo.test"}, P.ListaCuenta.Items.Cast(Of String)().ToArray())
             Assert.Equal("127.0.0.1", P.host)
             Assert.Equal(2525, P.PuerTo)
@@ -75,13 +79,17 @@ Public Class InicioTests
     Public Sub UnaPlantillaSinNombreNoSeGuarda()
         Using E As New Empresa
             Dim P As PrinCipal = E.Abrir()
+            Dim Dialogo As Form = Nothing
             E.Dialogos.Al(Of Fr_HtmlDesiGn)(
                 Sub(F)
+                    Dialogo = F
                     F.Cl_FicheroHTML.Text = "/datos/oferta.htm"
                     F.Aceptar.PerformClick()
                     F.CanCelar.PerformClick()
                 End Sub)
             P.BotMas.PerformClick()
+            ' It owns the message box that it showed: finalized instead, it would lay itself out after its font.
+            Assert.True(Dialogo.IsDisposed)
             Assert.Single(E.Dialogos.Mensajes)
             Assert.Empty(Directory.GetFiles(Path.Combine(E.Carpeta, "list"), "*.eml"))
         End Using
