@@ -174,9 +174,9 @@ Public Class PrinCipal
             RaiseEvent FinalizadoEmail()
             Exit Sub
         End If
-        ' Number of messages to send. Adding 0.49 before dividing makes CInt round up a partial
-        ' batch, e.g. 25 recipients at 10 per message gives 25.49 / 10 = 2.549, which rounds to 3.
-        Porcentaje = CInt((CuentasToCorreo.Count + 0.49) / DestXEmail)
+        ' Number of messages to send, a partial batch counting as one, e.g. 21 recipients at 10 per
+        ' message give 3. With no recipients-per-email value (0, no limit) it is one message.
+        If DestXEmail > 0 Then Porcentaje = Math.Ceiling(CuentasToCorreo.Count / DestXEmail)
         If Porcentaje <= 0 Then Porcentaje = 1
         If EmailXMin <= 0 Then
             EmailXMin = 1
@@ -227,12 +227,12 @@ Public Class PrinCipal
             End If
             ' Both modes read this list by message number. In template mode
             ' Cargar_Y_Filtrar_Emails fills it with one entry per address. The Email field may
-            ' hold several addresses separated by ";", and only parts containing "@" are added as
-            ' To.
+            ' hold several addresses separated by ";". Only in invoice mode are the parts
+            ' containing "@" added as To; a template batch goes as Bcc alone.
             WithAttachment = Split(EnviarFacturacionClientes.Item(Contador_Mails - 1).Email, ";")
             For i As Integer = 0 To WithAttachment.Count - 1
 
-                If InStr(WithAttachment(i).ToString, "@") Then
+                If Me.OkEmaildeFActuracion = True AndAlso InStr(WithAttachment(i).ToString, "@") Then
                     Try
                         _MSG.To.Add(WithAttachment(i))
                         If Err.Erl Then
@@ -326,14 +326,20 @@ Public Class PrinCipal
                 ' ServicePointManager settings are process-wide, so this callback applies to every
                 ' TLS connection the program opens.
                 ServicePointManager.ServerCertificateValidationCallback = AddressOf AcceptAllCertifications
-                ' Only SmtpException is caught here. SALIR is reset on each success, so the
-                ' closing message reflects only the last message sent.
+                ' A message that the server refuses, or that has no recipient, fails alone. SALIR
+                ' is reset on each success, so the closing message reflects only the last message
+                ' sent.
                 _STMP.Send(_MSG)
                 SALIR = False
                 ProcesoSave.Add("OK ENVIADO " & Linea)
             Catch ex As SmtpException
                 SALIR = True
+            Catch ex As InvalidOperationException
+                SALIR = True
             End Try
+            ' Releases the message's attachment and image files and the connection.
+            _MSG.Dispose()
+            _STMP.Dispose()
 
 
             Lbl_ProcEso.Text = "Enviando " & Format(Contador_Mails, "#,###") & " Emails" & vbNewLine & "A " & Format(Contador_Fin, "#,###") & " Destinatarios"
@@ -619,9 +625,11 @@ Public Class PrinCipal
 
                 ' A client with several addresses adds each one to CuentasToCorreo, plus one
                 ' Elementos per address. That keeps both lists the same length, which the sending
-                ' loop relies on when it indexes them by message.
+                ' loop relies on when it indexes them by message. An empty part, as after a final
+                ' ";", is no address and is skipped.
                 Cadinast = Split(Trim(_Fich.Fields("email")), ";")
                 For J = 0 To Cadinast.Count - 1
+                    If Trim(Cadinast(J)) = "" Then Continue For
                     CuentasToCorreo.Add(Trim(Cadinast(J).ToString))
                     Cuenta_OK = Cuenta_OK + 1
                     ' EnviarFacturacionClientes

@@ -1,22 +1,29 @@
 <Collection("Ventanas")>
 Public Class EnvioTests
 
-    <Fact>
-    Public Sub UnaPlantillaSeEnviaPorTandasEnCopiaOcultaConSuImagenYSuAdjunto()
+    ''' <summary>
+    ''' Each batch reaches its own recipients alone, a last partial batch included; with no
+    ''' recipients-per-email value (0) every address goes in one message. An address list that
+    ''' ends in ";" gives no empty address.
+    ''' </summary>
+    <Theory>
+    <InlineData(3, "alba@example.com, bravo@example.com, compras.bravo@example.com|duero@example.com")>
+    <InlineData(0, "alba@example.com, bravo@example.com, compras.bravo@example.com, duero@example.com")>
+    Public Sub UnaPlantillaSeEnviaPorTandasEnCopiaOcultaConSuImagenYSuAdjunto(ByVal DestinatariosxEmail As Integer, ByVal Tandas As String)
         Using E As New Empresa
-            E.Cuenta(2)
+            E.Cuenta(DestinatariosxEmail)
             E.Plantilla("Promo", False)
+            Dim Clientes As String = Path.Combine(E.Carpeta, "ges1001.nsd")
+            File.WriteAllText(Clientes, File.ReadAllText(Clientes).Replace("duero@example.com", "duero@example.com;"))
             Dim P As PrinCipal = E.Abrir()
             E.Enviar("Promo", "(Sin Perfil)")
             Assert.Equal({"Proceso finalizado correctamente"}, E.Dialogos.Mensajes)
             Dim Correos As String() = E.Correos()
-            Assert.Equal(2, Correos.Length)
-            For Each Tanda As String() In {({"alba@example.com", "bravo@example.com"}), ({"compras.bravo@example.com", "duero@example.com"})}
-                Assert.Contains(Correos, Function(C) Tanda.All(Function(A) Text.RegularExpressions.Regex.IsMatch(C, "^X-RcptTo: .*\b" & A, Text.RegularExpressions.RegexOptions.Multiline)))
-            Next
+            Assert.Equal(Tandas.Split("|"c).OrderBy(Function(T) T), Correos.Select(Function(C) Text.RegularExpressions.Regex.Match(C, "^X-RcptTo: (.*)$", Text.RegularExpressions.RegexOptions.Multiline).Groups(1).Value).OrderBy(Function(T) T))
             For Each C As String In Correos
                 Assert.Contains("Subject: Ofertas de Promo", C)
                 Assert.DoesNotContain("Bcc:", C)
+                Assert.DoesNotMatch("(?m)^To: *\S", C)
                 Assert.Contains("""cid:imagen1""", C)
                 Assert.DoesNotContain("cid:imagen2", C)
                 Assert.Contains("content-ID: <imagen1>", C, StringComparison.OrdinalIgnoreCase)
@@ -24,7 +31,7 @@ Public Class EnvioTests
             Next
             Assert.Contains(Informe_Email.Cast(Of String)(), Function(L) L.StartsWith("NOE") AndAlso L.Contains("Construcciones Ciria"))
             Dim Log As String = File.ReadAllText(Path.Combine(E.Carpeta, "emmas01.nsd"))
-            Assert.Equal(2, Split(Log, "OK ENVIADO").Length - 1)
+            Assert.Equal(Correos.Length, Split(Log, "OK ENVIADO").Length - 1)
         End Using
     End Sub
 
