@@ -153,7 +153,8 @@ Public Class PrinCipal
         ProcesoSave.Clear()
         Informe_Email.Clear()
         CArgar_CuentaSeleccionada()
-        If Trim(CorreoCuenta) < " " Then
+        ' An account without a host or a port cannot send, so it counts as no account.
+        If Trim(CorreoCuenta) < " " Or Trim(host) < " " Or PuerTo <= 0 Then
             MsgError(1, "")
             RaiseEvent FinalizadoEmail()
             Exit Sub
@@ -653,19 +654,19 @@ Public Class PrinCipal
 
     ''' <summary>
     ''' Does nothing when the account list is hidden, which means only one account is loaded; slot 0
-    ''' from Cargar_Cuenta is used. Otherwise the fields come from the list index captured in
-    ''' CArgar_VAriables_AntesHilo.
+    ''' from Cargar_Cuenta is used. Otherwise the fields come from the row whose address is the one
+    ''' shown in the list, as captured in CArgar_VAriables_AntesHilo, picked or typed.
     ''' </summary>
     Public Sub CArgar_CuentaSeleccionada()
         Dim IxR As Long = 0
         If ListaCuenta.Visible = False Then Exit Sub
         For I As Integer = 0 To 100
             If Cuentas(I, 0) = CorreoCuentaPropia.ToString Then
-                IxR = IndexCuentaPropia
+                IxR = I
                 CorreoCuenta = Cuentas(IxR, 0)
                 passCuenta = Cuentas(IxR, 1)
                 host = Cuentas(IxR, 2)
-                PuerTo = Cuentas(IxR, 3)
+                PuerTo = Val(Cuentas(IxR, 3))
                 If Val(Cuentas(IxR, 4)) > 0 Then
                     ActivSSL = True
                 Else

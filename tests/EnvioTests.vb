@@ -36,6 +36,33 @@ Public Class EnvioTests
     End Sub
 
     ''' <summary>
+    ''' An account without a host sends nothing; of several, the one whose address the list shows,
+    ''' picked or typed, sends.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaCuentaSinHostNoEnviaYLaQueMuestraLaListaSi()
+        Using E As New Empresa
+            E.Cuenta(0)
+            Dim Fichero As String = Path.Combine(E.Carpeta, "emaildat.con")
+            XML_Save(Fichero, "Mailing", "Host0", "")
+            E.Plantilla("Promo", False)
+            Dim P As PrinCipal = E.Abrir()
+            E.Enviar("Promo", "(Sin Perfil)")
+            Assert.StartsWith("No tiene una cuenta asignada", Assert.Single(E.Dialogos.Mensajes))
+            Assert.Empty(E.Correos())
+            For Each Par As String() In {({"Cuenta1", "ventas@norvo.test"}), ({"Host1", "127.0.0.1"}), ({"Puerto1", E.Puerto.ToString()}), ({"EmailxMinuto1", "1000"})}
+                XML_Save(Fichero, "Mailing", Par(0), Par(1))
+            Next
+            P.Cargar_Cuenta()
+            ' Typed into the list's box (Mono's edit box of the combo), which selects no item.
+            CType(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(P.ListaCuenta), TextBox).Text = "ventas@norvo.test"
+            E.Enviar("Promo", "(Sin Perfil)")
+            Assert.Equal("Proceso finalizado correctamente", E.Dialogos.Mensajes.Last())
+            Assert.Contains("From: ""ventas@norvo.test""", Assert.Single(E.Correos()))
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The codes, one per address, that a profile of the given lines keeps: lines of one kind
     ''' are alternatives, kinds must all hold, and the comparisons are between texts.
     ''' </summary>
