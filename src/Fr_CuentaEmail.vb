@@ -69,6 +69,9 @@ Public Class Fr_CuentaEmail
     End Sub
     Public Sub Grabar_EMAil()
         Dim iPos As Integer = 0
+        ' An account without an address would leave a gap that ends the list when it is loaded
+        ' again, and the table holds 101 accounts.
+        If Trim(Cl_Email.Text) < " " Or List_Email.Items.Count > UBound(Cuentas, 1) Then Exit Sub
         List_Email.Items.Add(Cl_Email.Text)
         iPos = List_Email.Items.Count - 1
         Cuentas(iPos, 0) = Cl_Email.Text

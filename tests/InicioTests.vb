@@ -23,7 +23,8 @@ Public Class InicioTests
             E.Dialogos.Al(Of Fr_CuentaEmail)(
                 Sub(F)
                     Dialogo = F
-                    For Each Correo As String In {"borrar@norvo.test", "ventas@norvo.test"}
+                    ' An address left blank is no account, and leaves no gap among the saved ones.
+                    For Each Correo As String In {"borrar@norvo.test", "", "ventas@norvo.test"}
                         F.Cl_Email.Text = Correo
                         F.Cl_HosT.Text = "127.0.0.1"
                         F.Cl_Puerto.Text = "2525"
