@@ -124,6 +124,8 @@ Public Class Fr_CuentaEmail
         Dim myPen As New Pen(blueBrush, 3)
         g.DrawLine(myPen, 0, 0 + (Me.Height - 3), 0 + (Me.Width - 3), 0 + (Me.Height - 3))
         g.DrawLine(myPen, 0 + (Me.Width - 3), 0, 0 + (Me.Width - 3), 0 + (Me.Height - 3))
+        myPen.Dispose()
+        blueBrush.Dispose()
     End Sub
     Public Sub New()
         ' Llamada necesaria para el diseñador.

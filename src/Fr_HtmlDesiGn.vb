@@ -159,6 +159,8 @@ Public Class Fr_HtmlDesiGn
         'SOMBRA
         tipo_grafico.DrawLine(tipo_pluma, 0, 0 + (Me.Height - 3), 0 + (Me.Width - 3), 0 + (Me.Height - 3))
         tipo_grafico.DrawLine(tipo_pluma, 0 + (Me.Width - 3), 0, 0 + (Me.Width - 3), 0 + (Me.Height - 3))
+        tipo_pluma.Dispose()
+        colorpareder.Dispose()
     End Sub
 
     Private Sub List_Archivos_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles List_Archivos.DragDrop

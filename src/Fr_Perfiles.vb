@@ -16,6 +16,8 @@ Public Class Fr_Perfiles
             ' they run at y 494 and x 625.
             .DrawLine(mPenMedio, 0, 0 + (Me.Height - 3), 0 + (Me.Width - 3), 0 + (Me.Height - 3))
             .DrawLine(mPenMedio, 0 + (Me.Width - 3), 0, 0 + (Me.Width - 3), 0 + (Me.Height - 3))
+            mPenMedio.Dispose()
+            mBrush.Dispose()
         End With
     End Sub
     Public Sub Configuracion_GENeral()
