@@ -92,8 +92,8 @@ Module FicherosINI
             'First lets trim off any trailing (nulls) from the buffer
             sBuffer = sBuffer.Substring(0, lSize - 1).TrimEnd
 
-            'split the buffer on the nulls, return the resulting String array
-            sReturn = sBuffer.Split(vbNullChar & "=")
+            'split the buffer on the nulls and the equal signs, return the resulting String array
+            sReturn = sBuffer.Split(CChar(vbNullChar), "="c)
         End If
         Return sReturn
 
