@@ -24,9 +24,9 @@ Module GlobalNet 'Funciones de Globales
                         zret = Right(fh, 2) & zchar & Mid(fh, 3, 2) & zchar & Left(fh, 2)
                     End If
                 End If
-                ' This replaces the result above, even for blank or letter-coded input.
-                If longDate Then
-                    zret = Right(fh, 2) & zchar & Mid(fh, 3, 2) & zchar & "20" & Left(fh, 2)
+                ' The long form puts "20" before the year decoded above; a blank date stays blank.
+                If longDate And zret <> "" Then
+                    zret = Left(zret, 6) & "20" & Right(zret, 2)
                 End If
             Case Else
                 zret = Space(6)
