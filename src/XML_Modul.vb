@@ -79,9 +79,10 @@ Module XML_Modul
                 Creado = True
 
             Next
+            ' A file under another root takes this header as its root, so the key can be read back.
             If Creado = False Then
                 XML_MyNode = XML_doc.CreateElement(Cabecera)
-
+                XML_doc.ReplaceChild(XML_MyNode, XML_doc.DocumentElement)
             End If
             Creado = False
             XML_NodeList = XML_doc.SelectNodes("/" & Cabecera & "/" & CLave)
@@ -93,7 +94,7 @@ Module XML_Modul
                 ' Only newly created keys store a trimmed value. Existing keys keep Valor exactly
                 ' as given.
                 XML_MyNode.InnerText = Trim(Valor)
-                ' The key is appended to the existing root, whatever its name.
+                ' The key is appended to the root, which is now the header.
                 XML_doc.DocumentElement.AppendChild(XML_MyNode)
             End If
         End If
