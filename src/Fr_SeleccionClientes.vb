@@ -109,8 +109,8 @@ Public Class Fr_SeleccionClientes
         For i As Integer = 0 To 100
             cadena2 = XML_Modul.XML_Read(fichero, "Filtro", "C" & Trim(i))
             If Trim(cadena2) > " " Then
-                ' An entry has the form column{action},value. For example, "Pais{igual},ES" gives
-                ' column "Pais", action "igual" and value "ES".
+                ' An entry has the form column {action} value, as Fr_Perfiles writes it. For example,
+                ' "Pais {Igual} ES" gives column "Pais", action "igual" and value "ES".
                 cadena = Trim(Mid(cadena2, 1, InStr(cadena2, "{") - 1))
                 Ncolumna.Add(cadena)        ' Coluumna
 
@@ -120,8 +120,8 @@ Public Class Fr_SeleccionClientes
                 ' and value keep their case.
                 cadena = LCase(cadena2.Substring(Coma, (coma2 - Coma)))
                 Ncolaccion.Add(cadena)     '  añadimos la acción.
-                ' The +1 skips the comma after the closing brace, so an entry without that comma
-                ' loses the first character of its value.
+                ' The +1 skips the space after the closing brace; "que contenga" compares the value
+                ' untrimmed.
                 Coma = InStr(cadena2, "}") + 1   ' saltamos la coma
                 cadena = cadena2.Substring(Coma)
                 ncolfiltro.Add(cadena)       'NoFac
