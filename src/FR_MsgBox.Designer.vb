@@ -27,7 +27,7 @@ Partial Class FR_MsgBox
         Me.BotSalir = New System.Windows.Forms.Button()
         Me.Lbl_MsgBox = New System.Windows.Forms.Label()
         Me.Bot_No = New System.Windows.Forms.Button()
-        Me.Bot_ACeptar = New System.Windows.Forms.Button()
+        Me.Bot_Aceptar = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Bot_Si
@@ -93,18 +93,18 @@ Partial Class FR_MsgBox
         Me.Bot_No.Text = "NO"
         Me.Bot_No.UseVisualStyleBackColor = True
         '
-        'Bot_ACeptar
+        'Bot_Aceptar
         '
-        Me.Bot_ACeptar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Silver
-        Me.Bot_ACeptar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Bot_ACeptar.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Bot_ACeptar.ForeColor = System.Drawing.Color.White
-        Me.Bot_ACeptar.Location = New System.Drawing.Point(242, 162)
-        Me.Bot_ACeptar.Name = "Bot_ACeptar"
-        Me.Bot_ACeptar.Size = New System.Drawing.Size(203, 40)
-        Me.Bot_ACeptar.TabIndex = 57
-        Me.Bot_ACeptar.Text = "Aceptar"
-        Me.Bot_ACeptar.UseVisualStyleBackColor = True
+        Me.Bot_Aceptar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Silver
+        Me.Bot_Aceptar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Bot_Aceptar.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Bot_Aceptar.ForeColor = System.Drawing.Color.White
+        Me.Bot_Aceptar.Location = New System.Drawing.Point(242, 162)
+        Me.Bot_Aceptar.Name = "Bot_Aceptar"
+        Me.Bot_Aceptar.Size = New System.Drawing.Size(203, 40)
+        Me.Bot_Aceptar.TabIndex = 57
+        Me.Bot_Aceptar.Text = "Aceptar"
+        Me.Bot_Aceptar.UseVisualStyleBackColor = True
         '
         'FR_MsgBox
         '
@@ -112,7 +112,7 @@ Partial Class FR_MsgBox
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.DodgerBlue
         Me.ClientSize = New System.Drawing.Size(690, 214)
-        Me.Controls.Add(Me.Bot_ACeptar)
+        Me.Controls.Add(Me.Bot_Aceptar)
         Me.Controls.Add(Me.Bot_No)
         Me.Controls.Add(Me.Lbl_MsgBox)
         Me.Controls.Add(Me.BotSalir)
@@ -131,5 +131,5 @@ Partial Class FR_MsgBox
     Friend WithEvents BotSalir As Button
     Friend WithEvents Lbl_MsgBox As Label
     Friend WithEvents Bot_No As Button
-    Friend WithEvents Bot_ACeptar As Button
+    Friend WithEvents Bot_Aceptar As Button
 End Class

@@ -6,7 +6,7 @@ Public Class FR_MsgBox
         Me.Close()
     End Sub
 
-    Private Sub Bot_ACeptar_Click(sender As Object, e As EventArgs) Handles Bot_ACeptar.Click
+    Private Sub Bot_Aceptar_Click(sender As Object, e As EventArgs) Handles Bot_Aceptar.Click
         OpcMSGError = 0
         Me.Close()
     End Sub
@@ -21,19 +21,19 @@ Public Class FR_MsgBox
     End Sub
 
     Private Sub FR_MsgBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Configuracion_GENEral()
+        Configuracion_General()
     End Sub
     ''' <summary>
     ''' Any nonzero OpcMSGError selects yes/no buttons and zero shows only Aceptar. This runs on
     ''' Load, so set the code before showing the form.
     ''' </summary>
-    Public Sub Configuracion_GENEral()
+    Public Sub Configuracion_General()
         If OpcMSGError = 0 Then
-            Bot_ACeptar.Visible = True
+            Bot_Aceptar.Visible = True
             Bot_No.Visible = False
             Bot_Si.Visible = False
         Else
-            Bot_ACeptar.Visible = False
+            Bot_Aceptar.Visible = False
             Bot_No.Visible = True
             Bot_Si.Visible = True
         End If

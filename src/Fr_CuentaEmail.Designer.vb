@@ -28,11 +28,11 @@ Partial Class Fr_CuentaEmail
         Me.Cl_Email = New System.Windows.Forms.TextBox
         Me.Cl_Pass = New System.Windows.Forms.TextBox
         Me.Lbl_Clave = New System.Windows.Forms.Label
-        Me.Cl_HosT = New System.Windows.Forms.TextBox
+        Me.Cl_Host = New System.Windows.Forms.TextBox
         Me.Lbl_Host = New System.Windows.Forms.Label
         Me.List_Email = New System.Windows.Forms.ListBox
         Me.ListaImages = New System.Windows.Forms.ImageList(Me.components)
-        Me.BoT_Kill = New System.Windows.Forms.Button
+        Me.Bot_Kill = New System.Windows.Forms.Button
         Me.ListaImagesPerfil = New System.Windows.Forms.ImageList(Me.components)
         Me.Bot_Add = New System.Windows.Forms.Button
         Me.Bot_Cancelar = New System.Windows.Forms.Button
@@ -94,13 +94,13 @@ Partial Class Fr_CuentaEmail
         Me.Lbl_Clave.TabIndex = 2
         Me.Lbl_Clave.Text = "Clave"
         '
-        'Cl_HosT
+        'Cl_Host
         '
-        Me.Cl_HosT.ForeColor = System.Drawing.Color.DimGray
-        Me.Cl_HosT.Location = New System.Drawing.Point(46, 203)
-        Me.Cl_HosT.Name = "Cl_HosT"
-        Me.Cl_HosT.Size = New System.Drawing.Size(432, 20)
-        Me.Cl_HosT.TabIndex = 4
+        Me.Cl_Host.ForeColor = System.Drawing.Color.DimGray
+        Me.Cl_Host.Location = New System.Drawing.Point(46, 203)
+        Me.Cl_Host.Name = "Cl_Host"
+        Me.Cl_Host.Size = New System.Drawing.Size(432, 20)
+        Me.Cl_Host.TabIndex = 4
         '
         'Lbl_Host
         '
@@ -130,25 +130,25 @@ Partial Class Fr_CuentaEmail
         Me.ListaImages.Images.SetKeyName(2, "delete.png")
         Me.ListaImages.Images.SetKeyName(3, "settings.png")
         '
-        'BoT_Kill
+        'Bot_Kill
         '
-        Me.BoT_Kill.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.BoT_Kill.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.BoT_Kill.FlatAppearance.BorderSize = 0
-        Me.BoT_Kill.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
-        Me.BoT_Kill.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
-        Me.BoT_Kill.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BoT_Kill.ForeColor = System.Drawing.Color.WhiteSmoke
-        Me.BoT_Kill.ImageIndex = 2
-        Me.BoT_Kill.ImageList = Me.ListaImagesPerfil
-        Me.BoT_Kill.Location = New System.Drawing.Point(715, 287)
-        Me.BoT_Kill.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
-        Me.BoT_Kill.Name = "BoT_Kill"
-        Me.BoT_Kill.Size = New System.Drawing.Size(26, 24)
-        Me.BoT_Kill.TabIndex = 17
-        Me.BoT_Kill.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.BoT_Kill.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.BoT_Kill.UseVisualStyleBackColor = False
+        Me.Bot_Kill.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Bot_Kill.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Bot_Kill.FlatAppearance.BorderSize = 0
+        Me.Bot_Kill.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        Me.Bot_Kill.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
+        Me.Bot_Kill.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Bot_Kill.ForeColor = System.Drawing.Color.WhiteSmoke
+        Me.Bot_Kill.ImageIndex = 2
+        Me.Bot_Kill.ImageList = Me.ListaImagesPerfil
+        Me.Bot_Kill.Location = New System.Drawing.Point(715, 287)
+        Me.Bot_Kill.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
+        Me.Bot_Kill.Name = "Bot_Kill"
+        Me.Bot_Kill.Size = New System.Drawing.Size(26, 24)
+        Me.Bot_Kill.TabIndex = 17
+        Me.Bot_Kill.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.Bot_Kill.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Bot_Kill.UseVisualStyleBackColor = False
         '
         'ListaImagesPerfil
         '
@@ -416,7 +416,7 @@ Partial Class Fr_CuentaEmail
         Me.Controls.Add(Me.Bot_Cancelar)
         Me.Controls.Add(Me.Bot_Aceptar)
         Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.BoT_Kill)
+        Me.Controls.Add(Me.Bot_Kill)
         Me.Controls.Add(Me.Bot_Add)
         Me.Controls.Add(Me.List_Email)
         Me.Controls.Add(Me.Lbl_Host)
@@ -424,7 +424,7 @@ Partial Class Fr_CuentaEmail
         Me.Controls.Add(Me.Lbl_Email)
         Me.Controls.Add(Me.Cl_Email)
         Me.Controls.Add(Me.Cl_Pass)
-        Me.Controls.Add(Me.Cl_HosT)
+        Me.Controls.Add(Me.Cl_Host)
         Me.Controls.Add(Me.Cl_Puerto)
         Me.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
@@ -439,11 +439,11 @@ Partial Class Fr_CuentaEmail
     Friend WithEvents Cl_Email As System.Windows.Forms.TextBox
     Friend WithEvents Cl_Pass As System.Windows.Forms.TextBox
     Friend WithEvents Lbl_Clave As System.Windows.Forms.Label
-    Friend WithEvents Cl_HosT As System.Windows.Forms.TextBox
+    Friend WithEvents Cl_Host As System.Windows.Forms.TextBox
     Friend WithEvents Lbl_Host As System.Windows.Forms.Label
     Friend WithEvents List_Email As System.Windows.Forms.ListBox
     Friend WithEvents ListaImages As System.Windows.Forms.ImageList
-    Friend WithEvents BoT_Kill As System.Windows.Forms.Button
+    Friend WithEvents Bot_Kill As System.Windows.Forms.Button
     Friend WithEvents Bot_Add As System.Windows.Forms.Button
     Friend WithEvents Bot_Cancelar As System.Windows.Forms.Button
     Friend WithEvents Bot_Aceptar As System.Windows.Forms.Button

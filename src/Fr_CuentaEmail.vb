@@ -1,9 +1,9 @@
 Public Class Fr_CuentaEmail
     Dim Cuentas(100, 7) As String
-    Public Sub Configuracion_GENeral()
-        Call CArgar_DAtos()
+    Public Sub Configuracion_General()
+        Call Cargar_Datos()
     End Sub
-    Public Sub CArgar_DAtos()
+    Public Sub Cargar_Datos()
         Dim I As Integer = 0
         Dim Texto As String = ""
         'Cargar la lista de cuentas que se Tienen disponibles 
@@ -22,7 +22,7 @@ Public Class Fr_CuentaEmail
             List_Email.Items.Add(Cuentas(I, 0))
         Next I
     End Sub
-    Public Sub Grabar_DATOs()
+    Public Sub Grabar_Datos()
         Dim I As Integer = 0
         On Error Resume Next
         Kill(Direc & "\emaildat.con")
@@ -40,14 +40,14 @@ Public Class Fr_CuentaEmail
             End If
         Next I
     End Sub
-    Public Sub Cargar_EMail()
+    Public Sub Cargar_Email()
         Dim I As Integer = 0
         If Trim(List_Email.SelectedItem) > " " Then
             For I = 0 To List_Email.Items.Count - 1
                 If List_Email.Items(I) = List_Email.SelectedItem Then
                     Cl_Email.Text = List_Email.SelectedItem
                     Cl_Pass.Text = Cuentas(I, 1)
-                    Cl_HosT.Text = Cuentas(I, 2)
+                    Cl_Host.Text = Cuentas(I, 2)
                     Cl_Puerto.Text = Cuentas(I, 3)
                     Cl_Usuario.Text = Cuentas(I, 5)
                     cl_EmailsXMin.Text = Trim(Cuentas(I, 6))
@@ -67,7 +67,7 @@ Public Class Fr_CuentaEmail
             Next I
         End If
     End Sub
-    Public Sub Grabar_EMAil()
+    Public Sub Grabar_Email()
         Dim iPos As Integer = 0
         ' An account without an address would leave a gap that ends the list when it is loaded
         ' again, and the table holds 101 accounts.
@@ -76,7 +76,7 @@ Public Class Fr_CuentaEmail
         iPos = List_Email.Items.Count - 1
         Cuentas(iPos, 0) = Cl_Email.Text
         Cuentas(iPos, 1) = Cl_Pass.Text
-        Cuentas(iPos, 2) = Cl_HosT.Text
+        Cuentas(iPos, 2) = Cl_Host.Text
         Cuentas(iPos, 3) = Cl_Puerto.Text
         If Ch_ActivSSL.Checked = True Then
             Cuentas(iPos, 4) = "1"
@@ -145,22 +145,22 @@ Public Class Fr_CuentaEmail
         End Select
     End Sub
     Private Sub Fr_CuentaEmail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call Configuracion_GENeral()
+        Call Configuracion_General()
     End Sub
     Private Sub List_Email_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_Email.Click
-        Call Cargar_EMail()
+        Call Cargar_Email()
     End Sub
     Private Sub Bot_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Add.Click
-        Call Grabar_EMAil()
+        Call Grabar_Email()
     End Sub
 
 
     Private Sub Bot_Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Aceptar.Click
-        Call Grabar_DATOs()
+        Call Grabar_Datos()
         Me.Close()
     End Sub
 
-    Private Sub BoT_Kill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoT_Kill.Click
+    Private Sub Bot_Kill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Kill.Click
         Call Borrar_Email()
     End Sub
 
@@ -191,12 +191,12 @@ Public Class Fr_CuentaEmail
         If Trim(Cl_Pass.Text) < " " Then Lbl_Clave.Visible = True
     End Sub
 
-    Private Sub Cl_HosT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cl_HosT.GotFocus
+    Private Sub Cl_Host_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cl_Host.GotFocus
         Lbl_Host.Visible = False
     End Sub
 
-    Private Sub Cl_HosT_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cl_HosT.LostFocus
-        If Trim(Cl_HosT.Text) < " " Then Lbl_Host.Visible = True
+    Private Sub Cl_Host_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cl_Host.LostFocus
+        If Trim(Cl_Host.Text) < " " Then Lbl_Host.Visible = True
     End Sub
 
     Private Sub Cl_Puerto_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cl_Puerto.GotFocus
@@ -215,7 +215,7 @@ Public Class Fr_CuentaEmail
     End Sub
 
     Private Sub Lbl_Host_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Host.Click
-        Cl_HosT.Focus()
+        Cl_Host.Focus()
     End Sub
 
     Private Sub Lbl_Puerto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Puerto.Click

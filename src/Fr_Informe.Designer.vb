@@ -24,10 +24,10 @@ Partial Class Fr_Informe
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Fr_Informe))
-        Me.BoT_Copy = New System.Windows.Forms.Button()
+        Me.Bot_Copy = New System.Windows.Forms.Button()
         Me.ListaImages = New System.Windows.Forms.ImageList(Me.components)
         Me.Aceptar = New System.Windows.Forms.Button()
-        Me.List_REport = New System.Windows.Forms.ListBox()
+        Me.List_Report = New System.Windows.Forms.ListBox()
         Me.ClHFecha = New System.Windows.Forms.MaskedTextBox()
         Me.ClDfecha = New System.Windows.Forms.MaskedTextBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -37,24 +37,24 @@ Partial Class Fr_Informe
         Me.List_Perfil = New System.Windows.Forms.ComboBox()
         Me.SuspendLayout()
         '
-        'BoT_Copy
+        'Bot_Copy
         '
-        Me.BoT_Copy.BackColor = System.Drawing.Color.White
-        Me.BoT_Copy.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.BoT_Copy.FlatAppearance.BorderSize = 0
-        Me.BoT_Copy.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
-        Me.BoT_Copy.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
-        Me.BoT_Copy.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BoT_Copy.ImageIndex = 4
-        Me.BoT_Copy.ImageList = Me.ListaImages
-        Me.BoT_Copy.Location = New System.Drawing.Point(931, 10)
-        Me.BoT_Copy.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
-        Me.BoT_Copy.Name = "BoT_Copy"
-        Me.BoT_Copy.Size = New System.Drawing.Size(36, 41)
-        Me.BoT_Copy.TabIndex = 58
-        Me.BoT_Copy.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.BoT_Copy.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.BoT_Copy.UseVisualStyleBackColor = False
+        Me.Bot_Copy.BackColor = System.Drawing.Color.White
+        Me.Bot_Copy.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Bot_Copy.FlatAppearance.BorderSize = 0
+        Me.Bot_Copy.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        Me.Bot_Copy.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
+        Me.Bot_Copy.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Bot_Copy.ImageIndex = 4
+        Me.Bot_Copy.ImageList = Me.ListaImages
+        Me.Bot_Copy.Location = New System.Drawing.Point(931, 10)
+        Me.Bot_Copy.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
+        Me.Bot_Copy.Name = "Bot_Copy"
+        Me.Bot_Copy.Size = New System.Drawing.Size(36, 41)
+        Me.Bot_Copy.TabIndex = 58
+        Me.Bot_Copy.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.Bot_Copy.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Bot_Copy.UseVisualStyleBackColor = False
         '
         'ListaImages
         '
@@ -85,21 +85,21 @@ Partial Class Fr_Informe
         Me.Aceptar.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.Aceptar.UseVisualStyleBackColor = False
         '
-        'List_REport
+        'List_Report
         '
-        Me.List_REport.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.List_Report.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.List_REport.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.List_REport.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.List_REport.FormattingEnabled = True
-        Me.List_REport.ItemHeight = 16
-        Me.List_REport.Location = New System.Drawing.Point(27, 94)
-        Me.List_REport.Name = "List_REport"
-        Me.List_REport.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
-        Me.List_REport.Size = New System.Drawing.Size(940, 386)
-        Me.List_REport.Sorted = True
-        Me.List_REport.TabIndex = 61
+        Me.List_Report.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.List_Report.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.List_Report.FormattingEnabled = True
+        Me.List_Report.ItemHeight = 16
+        Me.List_Report.Location = New System.Drawing.Point(27, 94)
+        Me.List_Report.Name = "List_Report"
+        Me.List_Report.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
+        Me.List_Report.Size = New System.Drawing.Size(940, 386)
+        Me.List_Report.Sorted = True
+        Me.List_Report.TabIndex = 61
         '
         'ClHFecha
         '
@@ -184,9 +184,9 @@ Partial Class Fr_Informe
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.List_REport)
+        Me.Controls.Add(Me.List_Report)
         Me.Controls.Add(Me.Aceptar)
-        Me.Controls.Add(Me.BoT_Copy)
+        Me.Controls.Add(Me.Bot_Copy)
         Me.KeyPreview = True
         Me.Name = "Fr_Informe"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
@@ -195,10 +195,10 @@ Partial Class Fr_Informe
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents BoT_Copy As System.Windows.Forms.Button
+    Friend WithEvents Bot_Copy As System.Windows.Forms.Button
     Friend WithEvents ListaImages As System.Windows.Forms.ImageList
     Friend WithEvents Aceptar As System.Windows.Forms.Button
-    Friend WithEvents List_REport As System.Windows.Forms.ListBox
+    Friend WithEvents List_Report As System.Windows.Forms.ListBox
     Friend WithEvents ClHFecha As System.Windows.Forms.MaskedTextBox
     Friend WithEvents ClDfecha As System.Windows.Forms.MaskedTextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

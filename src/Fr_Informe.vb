@@ -12,9 +12,9 @@ Public Class Fr_Informe
 
     End Sub
     Private Sub Fr_Informe_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Call Configuracion_GEneral()
+        Call Configuracion_General()
     End Sub
-    Sub Configuracion_GEneral()
+    Sub Configuracion_General()
 
         Dim m_cara_ficha As Integer
         Dim i As Long
@@ -25,20 +25,20 @@ Public Class Fr_Informe
         ' Informe_Email is read from index 1 through Count.
         For i = 1 To m_cara_ficha
 
-            Call List_REport.Items.Add(z_LKModulo.Informe_Email.Item(i).ToString())
+            Call List_Report.Items.Add(z_LKModulo.Informe_Email.Item(i).ToString())
 
         Next
     End Sub
 
-    Private Sub BoT_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoT_Copy.Click
+    Private Sub Bot_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Copy.Click
         Dim Cadena As String
         Dim i As Integer
         Cadena = ""
         System.Windows.Forms.Clipboard.Clear()
-        For i = 0 To List_REport.Items.Count - 1
-            ' List_REport is Sorted, so the copied lines follow the items' text order, each ending
+        For i = 0 To List_Report.Items.Count - 1
+            ' List_Report is Sorted, so the copied lines follow the items' text order, each ending
             ' in CR LF.
-            Cadena = Cadena + List_REport.Items(i).ToString() + Chr(13) + Chr(10)
+            Cadena = Cadena + List_Report.Items(i).ToString() + Chr(13) + Chr(10)
         Next
         System.Windows.Forms.Clipboard.SetText(Cadena)
 
@@ -61,7 +61,7 @@ Public Class Fr_Informe
         If System.Char.IsDigit(e.KeyChar) Then
         Else
             If e.KeyChar = Chr(13) Then
-                Call BuscarDAtos()
+                Call BuscarDatos()
             End If
 
         End If
@@ -73,7 +73,7 @@ Public Class Fr_Informe
         ' suppressed where one would follow.
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
-            BuscarDAtos()
+            BuscarDatos()
         End If
     End Sub
     Private Sub ClDfecha_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClDfecha.GotFocus
@@ -107,7 +107,7 @@ Public Class Fr_Informe
         End If
 
     End Sub
-    Sub BuscarDAtos()
+    Sub BuscarDatos()
         Dim b_encontrado As Boolean
         Dim cadena As String
 
@@ -148,7 +148,7 @@ Public Class Fr_Informe
 
         Dim valor As String
         ' Cleared before the selection check so a stale log never stays beside an empty selection.
-        Me.List_REport.Items.Clear()
+        Me.List_Report.Items.Clear()
         If Me.List_Perfil.SelectedItem Is Nothing Then Exit Sub
 
         Dim nf_perfil As New NSNFileControL.NSFile
@@ -156,7 +156,7 @@ Public Class Fr_Informe
         tabla = "emmas" & z_LKModulo.Comun
         nf_perfil.OpenFile(z_LKModulo.Direc + "\" & tabla & ".nsd", z_LKModulo.Direc)
         ' Assumes the date part of the item plus its space take exactly 9 characters, as in an
-        ' 8-character fecha from BuscarDAtos, so "12/34/56 REF" gives "REF". A shorter item
+        ' 8-character fecha from BuscarDatos, so "12/34/56 REF" gives "REF". A shorter item
         ' throws.
         valor = Trim(Me.List_Perfil.SelectedItem.ToString.Substring(9))
 
@@ -166,7 +166,7 @@ Public Class Fr_Informe
         ' Repositions to the first row in the new sort order.
         nf_perfil.MoveFirst()
         Do While nf_perfil.Eof = False
-            Me.List_REport.Items.Add(nf_perfil.Fields("posicion grid") + " " + nf_perfil.Fields("proceso"))
+            Me.List_Report.Items.Add(nf_perfil.Fields("posicion grid") + " " + nf_perfil.Fields("proceso"))
 
             nf_perfil.MoveNext()
         Loop

@@ -30,16 +30,16 @@ Partial Class Fr_Perfiles
         Me.Label5 = New System.Windows.Forms.Label()
         Me.List_Filtro = New System.Windows.Forms.ListBox()
         Me.Lbl_Campos = New System.Windows.Forms.Label()
-        Me.Cl_ValoR = New System.Windows.Forms.TextBox()
-        Me.LBl_VAlor = New System.Windows.Forms.Label()
+        Me.Cl_Valor = New System.Windows.Forms.TextBox()
+        Me.Lbl_Valor = New System.Windows.Forms.Label()
         Me.List_Campos = New System.Windows.Forms.ComboBox()
         Me.Cl_Perfil = New System.Windows.Forms.TextBox()
         Me.Lbl_Perfil = New System.Windows.Forms.Label()
         Me.ListaImagesPerfil = New System.Windows.Forms.ImageList(Me.components)
         Me.Bot_Kill = New System.Windows.Forms.Button()
-        Me.Bot_ADd = New System.Windows.Forms.Button()
+        Me.Bot_Add = New System.Windows.Forms.Button()
         Me.ListaImages = New System.Windows.Forms.ImageList(Me.components)
-        Me.BoT_Borrar = New System.Windows.Forms.Button()
+        Me.Bot_Borrar = New System.Windows.Forms.Button()
         Me.Bot_Grabar = New System.Windows.Forms.Button()
         Me.List_Op = New System.Windows.Forms.ComboBox()
         Me.Lbl_OP = New System.Windows.Forms.Label()
@@ -116,24 +116,24 @@ Partial Class Fr_Perfiles
         Me.Lbl_Campos.TabIndex = 55
         Me.Lbl_Campos.Text = "Campos"
         '
-        'Cl_ValoR
+        'Cl_Valor
         '
-        Me.Cl_ValoR.ForeColor = System.Drawing.Color.DimGray
-        Me.Cl_ValoR.Location = New System.Drawing.Point(216, 166)
-        Me.Cl_ValoR.Name = "Cl_ValoR"
-        Me.Cl_ValoR.Size = New System.Drawing.Size(348, 20)
-        Me.Cl_ValoR.TabIndex = 73
+        Me.Cl_Valor.ForeColor = System.Drawing.Color.DimGray
+        Me.Cl_Valor.Location = New System.Drawing.Point(216, 166)
+        Me.Cl_Valor.Name = "Cl_Valor"
+        Me.Cl_Valor.Size = New System.Drawing.Size(348, 20)
+        Me.Cl_Valor.TabIndex = 73
         '
-        'LBl_VAlor
+        'Lbl_Valor
         '
-        Me.LBl_VAlor.AutoSize = True
-        Me.LBl_VAlor.BackColor = System.Drawing.Color.White
-        Me.LBl_VAlor.ForeColor = System.Drawing.Color.Silver
-        Me.LBl_VAlor.Location = New System.Drawing.Point(228, 169)
-        Me.LBl_VAlor.Name = "LBl_VAlor"
-        Me.LBl_VAlor.Size = New System.Drawing.Size(31, 13)
-        Me.LBl_VAlor.TabIndex = 72
-        Me.LBl_VAlor.Text = "Valor"
+        Me.Lbl_Valor.AutoSize = True
+        Me.Lbl_Valor.BackColor = System.Drawing.Color.White
+        Me.Lbl_Valor.ForeColor = System.Drawing.Color.Silver
+        Me.Lbl_Valor.Location = New System.Drawing.Point(228, 169)
+        Me.Lbl_Valor.Name = "Lbl_Valor"
+        Me.Lbl_Valor.Size = New System.Drawing.Size(31, 13)
+        Me.Lbl_Valor.TabIndex = 72
+        Me.Lbl_Valor.Text = "Valor"
         '
         'List_Campos
         '
@@ -194,24 +194,24 @@ Partial Class Fr_Perfiles
         Me.Bot_Kill.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.Bot_Kill.UseVisualStyleBackColor = False
         '
-        'Bot_ADd
+        'Bot_Add
         '
-        Me.Bot_ADd.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.Bot_ADd.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.Bot_ADd.FlatAppearance.BorderSize = 0
-        Me.Bot_ADd.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
-        Me.Bot_ADd.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
-        Me.Bot_ADd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Bot_ADd.ImageIndex = 0
-        Me.Bot_ADd.ImageList = Me.ListaImagesPerfil
-        Me.Bot_ADd.Location = New System.Drawing.Point(508, 238)
-        Me.Bot_ADd.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
-        Me.Bot_ADd.Name = "Bot_ADd"
-        Me.Bot_ADd.Size = New System.Drawing.Size(21, 20)
-        Me.Bot_ADd.TabIndex = 80
-        Me.Bot_ADd.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Bot_ADd.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.Bot_ADd.UseVisualStyleBackColor = False
+        Me.Bot_Add.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Bot_Add.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Bot_Add.FlatAppearance.BorderSize = 0
+        Me.Bot_Add.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        Me.Bot_Add.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
+        Me.Bot_Add.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Bot_Add.ImageIndex = 0
+        Me.Bot_Add.ImageList = Me.ListaImagesPerfil
+        Me.Bot_Add.Location = New System.Drawing.Point(508, 238)
+        Me.Bot_Add.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
+        Me.Bot_Add.Name = "Bot_Add"
+        Me.Bot_Add.Size = New System.Drawing.Size(21, 20)
+        Me.Bot_Add.TabIndex = 80
+        Me.Bot_Add.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.Bot_Add.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Bot_Add.UseVisualStyleBackColor = False
         '
         'ListaImages
         '
@@ -223,24 +223,24 @@ Partial Class Fr_Perfiles
         Me.ListaImages.Images.SetKeyName(3, "settings.png")
         Me.ListaImages.Images.SetKeyName(4, "save.png")
         '
-        'BoT_Borrar
+        'Bot_Borrar
         '
-        Me.BoT_Borrar.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.BoT_Borrar.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.BoT_Borrar.FlatAppearance.BorderSize = 0
-        Me.BoT_Borrar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
-        Me.BoT_Borrar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
-        Me.BoT_Borrar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BoT_Borrar.ImageIndex = 2
-        Me.BoT_Borrar.ImageList = Me.ListaImages
-        Me.BoT_Borrar.Location = New System.Drawing.Point(528, 22)
-        Me.BoT_Borrar.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
-        Me.BoT_Borrar.Name = "BoT_Borrar"
-        Me.BoT_Borrar.Size = New System.Drawing.Size(36, 41)
-        Me.BoT_Borrar.TabIndex = 82
-        Me.BoT_Borrar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.BoT_Borrar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.BoT_Borrar.UseVisualStyleBackColor = False
+        Me.Bot_Borrar.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Bot_Borrar.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Bot_Borrar.FlatAppearance.BorderSize = 0
+        Me.Bot_Borrar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        Me.Bot_Borrar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
+        Me.Bot_Borrar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Bot_Borrar.ImageIndex = 2
+        Me.Bot_Borrar.ImageList = Me.ListaImages
+        Me.Bot_Borrar.Location = New System.Drawing.Point(528, 22)
+        Me.Bot_Borrar.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
+        Me.Bot_Borrar.Name = "Bot_Borrar"
+        Me.Bot_Borrar.Size = New System.Drawing.Size(36, 41)
+        Me.Bot_Borrar.TabIndex = 82
+        Me.Bot_Borrar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.Bot_Borrar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Bot_Borrar.UseVisualStyleBackColor = False
         '
         'Bot_Grabar
         '
@@ -310,11 +310,11 @@ Partial Class Fr_Perfiles
         Me.Controls.Add(Me.Lbl_OP)
         Me.Controls.Add(Me.List_Op)
         Me.Controls.Add(Me.Bot_Grabar)
-        Me.Controls.Add(Me.BoT_Borrar)
+        Me.Controls.Add(Me.Bot_Borrar)
         Me.Controls.Add(Me.Bot_Kill)
-        Me.Controls.Add(Me.Bot_ADd)
+        Me.Controls.Add(Me.Bot_Add)
         Me.Controls.Add(Me.Lbl_Perfil)
-        Me.Controls.Add(Me.LBl_VAlor)
+        Me.Controls.Add(Me.Lbl_Valor)
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.BotSalir)
         Me.Controls.Add(Me.Label6)
@@ -324,7 +324,7 @@ Partial Class Fr_Perfiles
         Me.Controls.Add(Me.Lbl_Campos)
         Me.Controls.Add(Me.Cl_Perfil)
         Me.Controls.Add(Me.List_Campos)
-        Me.Controls.Add(Me.Cl_ValoR)
+        Me.Controls.Add(Me.Cl_Valor)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "Fr_Perfiles"
@@ -340,16 +340,16 @@ Partial Class Fr_Perfiles
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents List_Filtro As System.Windows.Forms.ListBox
     Friend WithEvents Lbl_Campos As System.Windows.Forms.Label
-    Friend WithEvents Cl_ValoR As System.Windows.Forms.TextBox
-    Friend WithEvents LBl_VAlor As System.Windows.Forms.Label
+    Friend WithEvents Cl_Valor As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_Valor As System.Windows.Forms.Label
     Friend WithEvents List_Campos As System.Windows.Forms.ComboBox
     Friend WithEvents Cl_Perfil As System.Windows.Forms.TextBox
     Friend WithEvents Lbl_Perfil As System.Windows.Forms.Label
     Friend WithEvents ListaImagesPerfil As System.Windows.Forms.ImageList
     Friend WithEvents Bot_Kill As System.Windows.Forms.Button
-    Friend WithEvents Bot_ADd As System.Windows.Forms.Button
+    Friend WithEvents Bot_Add As System.Windows.Forms.Button
     Friend WithEvents ListaImages As System.Windows.Forms.ImageList
-    Friend WithEvents BoT_Borrar As System.Windows.Forms.Button
+    Friend WithEvents Bot_Borrar As System.Windows.Forms.Button
     Friend WithEvents Bot_Grabar As System.Windows.Forms.Button
     Friend WithEvents List_Op As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_OP As System.Windows.Forms.Label

@@ -20,21 +20,21 @@ Public Class Fr_Perfiles
             mBrush.Dispose()
         End With
     End Sub
-    Public Sub Configuracion_GENeral()
-        Cargar_CAmpos()
+    Public Sub Configuracion_General()
+        Cargar_Campos()
         Cargar_Op()
         Carga_Valores()
     End Sub
     ''' <summary>
     ''' Lists the field names of the clients table, which the profile lines test.
     ''' </summary>
-    Public Sub Cargar_CAmpos()
+    Public Sub Cargar_Campos()
         Dim Tabla As New NSNFileControL.NSFile
         Tabla.OpenFile(Direc & "\ges10" & Comun & ".nsd", Direc)
         List_Campos.Items.AddRange(Tabla.FieldNames())
         Tabla.CloseDB()
     End Sub
-    Public Sub CArgar_DAtos()
+    Public Sub Cargar_Datos()
 
     End Sub
     ''' <summary>
@@ -54,10 +54,10 @@ Public Class Fr_Perfiles
         ' An empty trimmed text sorts before a space, so any blank field stops the add.
         If Trim(List_Campos.Text) < " " Then Exit Sub
         If Trim(List_Op.Text) < " " Then Exit Sub
-        If Trim(Cl_ValoR.Text) < " " Then Exit Sub
+        If Trim(Cl_Valor.Text) < " " Then Exit Sub
         ' Format is field, operator, value, e.g. "Ciudad {Igual} Madrid". The value is kept
         ' untrimmed.
-        List_Filtro.Items.Add(List_Campos.Text & " " & List_Op.Text & " " & Cl_ValoR.Text)
+        List_Filtro.Items.Add(List_Campos.Text & " " & List_Op.Text & " " & Cl_Valor.Text)
     End Sub
     Public Sub Borrar_Lista()
         If List_Filtro.SelectedItems.Count > 0 Then
@@ -66,7 +66,7 @@ Public Class Fr_Perfiles
             List_Filtro.Items.Remove(List_Filtro.SelectedItem)
         End If
     End Sub
-    Public Sub Grabar_VAlores()
+    Public Sub Grabar_Valores()
         If Trim(Cl_Perfil.Text) < " " Then
             MsgError(200, "")
             Exit Sub
@@ -86,9 +86,9 @@ Public Class Fr_Perfiles
         Close()
     End Sub
     Public Sub Carga_Valores()
-        If Trim(FicheroPErfiles) < " " Then Exit Sub
-        Dim Fic As String = Direc & "\List\" & FicheroPErfiles & ".pfl"
-        Cl_Perfil.Text = Trim(FicheroPErfiles)
+        If Trim(FicheroPerfiles) < " " Then Exit Sub
+        Dim Fic As String = Direc & "\List\" & FicheroPerfiles & ".pfl"
+        Cl_Perfil.Text = Trim(FicheroPerfiles)
         Lbl_Perfil.Visible = False
         List_Filtro.Items.Clear()
         Dim Dat As String = ""
@@ -131,7 +131,7 @@ Public Class Fr_Perfiles
     End Sub
 
     Private Sub Fr_CuentaEmail_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Configuracion_GENeral()
+        Configuracion_General()
     End Sub
 
     Private Sub BotSalir_Click(sender As Object, e As EventArgs) Handles BotSalir.Click
@@ -190,31 +190,31 @@ Public Class Fr_Perfiles
         If Trim(List_Op.Text) < " " Then Lbl_OP.Visible = True
     End Sub
 
-    Private Sub LBl_VAlor_Click(sender As Object, e As EventArgs) Handles LBl_VAlor.Click
-        Cl_ValoR.Focus()
+    Private Sub Lbl_Valor_Click(sender As Object, e As EventArgs) Handles Lbl_Valor.Click
+        Cl_Valor.Focus()
     End Sub
 
-    Private Sub Cl_ValoR_GotFocus(sender As Object, e As EventArgs) Handles Cl_ValoR.GotFocus
-        LBl_VAlor.Visible = False
+    Private Sub Cl_Valor_GotFocus(sender As Object, e As EventArgs) Handles Cl_Valor.GotFocus
+        Lbl_Valor.Visible = False
     End Sub
 
-    Private Sub Cl_ValoR_LostFocus(sender As Object, e As EventArgs) Handles Cl_ValoR.LostFocus
-        If Trim(Cl_ValoR.Text) < " " Then LBl_VAlor.Visible = True
+    Private Sub Cl_Valor_LostFocus(sender As Object, e As EventArgs) Handles Cl_Valor.LostFocus
+        If Trim(Cl_Valor.Text) < " " Then Lbl_Valor.Visible = True
     End Sub
 
-    Private Sub Bot_ADd_Click(sender As Object, e As EventArgs) Handles Bot_ADd.Click
+    Private Sub Bot_Add_Click(sender As Object, e As EventArgs) Handles Bot_Add.Click
         Sumar_Lista()
     End Sub
 
     Private Sub Bot_Grabar_Click(sender As Object, e As EventArgs) Handles Bot_Grabar.Click
-        Grabar_VAlores()
+        Grabar_Valores()
     End Sub
 
     Private Sub Bot_Kill_Click(sender As Object, e As EventArgs) Handles Bot_Kill.Click
         Borrar_Lista()
     End Sub
 
-    Private Sub BoT_Borrar_Click(sender As Object, e As EventArgs) Handles BoT_Borrar.Click
+    Private Sub Bot_Borrar_Click(sender As Object, e As EventArgs) Handles Bot_Borrar.Click
         Borrar_Perfil()
     End Sub
 End Class

@@ -29,9 +29,9 @@ Partial Class Fr_SeleccionClientes
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.CanCelar = New System.Windows.Forms.Button()
+        Me.Cancelar = New System.Windows.Forms.Button()
         Me.Aceptar = New System.Windows.Forms.Button()
-        Me.BoTMarcar = New System.Windows.Forms.Button()
+        Me.BotMarcar = New System.Windows.Forms.Button()
         Me.ListaImages = New System.Windows.Forms.ImageList(Me.components)
         Me.Bot_DesMarcar = New System.Windows.Forms.Button()
         Me.Bot_ToolTip = New System.Windows.Forms.ToolTip(Me.components)
@@ -91,23 +91,23 @@ Partial Class Fr_SeleccionClientes
         Me.Label1.TabIndex = 72
         Me.Label1.Text = "Hasta"
         '
-        'CanCelar
+        'Cancelar
         '
-        Me.CanCelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CanCelar.BackColor = System.Drawing.Color.Silver
-        Me.CanCelar.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.CanCelar.FlatAppearance.BorderSize = 0
-        Me.CanCelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.CanCelar.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CanCelar.ForeColor = System.Drawing.Color.White
-        Me.CanCelar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.CanCelar.Location = New System.Drawing.Point(625, 399)
-        Me.CanCelar.Name = "CanCelar"
-        Me.CanCelar.Size = New System.Drawing.Size(149, 28)
-        Me.CanCelar.TabIndex = 75
-        Me.CanCelar.Text = "Cancelar"
-        Me.CanCelar.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.CanCelar.UseVisualStyleBackColor = False
+        Me.Cancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Cancelar.BackColor = System.Drawing.Color.Silver
+        Me.Cancelar.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Cancelar.FlatAppearance.BorderSize = 0
+        Me.Cancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Cancelar.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cancelar.ForeColor = System.Drawing.Color.White
+        Me.Cancelar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Cancelar.Location = New System.Drawing.Point(625, 399)
+        Me.Cancelar.Name = "Cancelar"
+        Me.Cancelar.Size = New System.Drawing.Size(149, 28)
+        Me.Cancelar.TabIndex = 75
+        Me.Cancelar.Text = "Cancelar"
+        Me.Cancelar.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Cancelar.UseVisualStyleBackColor = False
         '
         'Aceptar
         '
@@ -127,25 +127,25 @@ Partial Class Fr_SeleccionClientes
         Me.Aceptar.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.Aceptar.UseVisualStyleBackColor = False
         '
-        'BoTMarcar
+        'BotMarcar
         '
-        Me.BoTMarcar.BackColor = System.Drawing.Color.White
-        Me.BoTMarcar.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.BoTMarcar.FlatAppearance.BorderSize = 0
-        Me.BoTMarcar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
-        Me.BoTMarcar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
-        Me.BoTMarcar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BoTMarcar.ImageIndex = 5
-        Me.BoTMarcar.ImageList = Me.ListaImages
-        Me.BoTMarcar.Location = New System.Drawing.Point(12, 75)
-        Me.BoTMarcar.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
-        Me.BoTMarcar.Name = "BoTMarcar"
-        Me.BoTMarcar.Size = New System.Drawing.Size(23, 23)
-        Me.BoTMarcar.TabIndex = 76
-        Me.BoTMarcar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.BoTMarcar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.Bot_ToolTip.SetToolTip(Me.BoTMarcar, "Marcar Todos los Clientes encontrados")
-        Me.BoTMarcar.UseVisualStyleBackColor = False
+        Me.BotMarcar.BackColor = System.Drawing.Color.White
+        Me.BotMarcar.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BotMarcar.FlatAppearance.BorderSize = 0
+        Me.BotMarcar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        Me.BotMarcar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
+        Me.BotMarcar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BotMarcar.ImageIndex = 5
+        Me.BotMarcar.ImageList = Me.ListaImages
+        Me.BotMarcar.Location = New System.Drawing.Point(12, 75)
+        Me.BotMarcar.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
+        Me.BotMarcar.Name = "BotMarcar"
+        Me.BotMarcar.Size = New System.Drawing.Size(23, 23)
+        Me.BotMarcar.TabIndex = 76
+        Me.BotMarcar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BotMarcar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Bot_ToolTip.SetToolTip(Me.BotMarcar, "Marcar Todos los Clientes encontrados")
+        Me.BotMarcar.UseVisualStyleBackColor = False
         '
         'ListaImages
         '
@@ -276,8 +276,8 @@ Partial Class Fr_SeleccionClientes
         Me.Controls.Add(Me.ClHFecha)
         Me.Controls.Add(Me.ClDfecha)
         Me.Controls.Add(Me.Bot_DesMarcar)
-        Me.Controls.Add(Me.BoTMarcar)
-        Me.Controls.Add(Me.CanCelar)
+        Me.Controls.Add(Me.BotMarcar)
+        Me.Controls.Add(Me.Cancelar)
         Me.Controls.Add(Me.Aceptar)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Label4)
@@ -295,9 +295,9 @@ Partial Class Fr_SeleccionClientes
     Friend WithEvents Label6 As Label
     Friend WithEvents Label4 As Label
     Friend WithEvents Label1 As Label
-    Friend WithEvents CanCelar As Button
+    Friend WithEvents Cancelar As Button
     Friend WithEvents Aceptar As Button
-    Friend WithEvents BoTMarcar As Button
+    Friend WithEvents BotMarcar As Button
     Friend WithEvents ListaImages As ImageList
     Friend WithEvents Bot_DesMarcar As Button
     Friend WithEvents Bot_ToolTip As ToolTip

@@ -41,7 +41,7 @@ Public Class Fr_SeleccionClientes
     Private Sub ClHFecha_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ClHFecha.KeyPress
         If e.KeyChar = Chr(13) Then
             ' Enter in the end date runs the search.
-            BuscarDAtos()
+            BuscarDatos()
         End If
     End Sub
     Private Sub ClHFecha_KeyDown(sender As Object, e As KeyEventArgs) Handles ClHFecha.KeyDown
@@ -50,7 +50,7 @@ Public Class Fr_SeleccionClientes
         ' suppressed where one would follow.
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
-            BuscarDAtos()
+            BuscarDatos()
         End If
     End Sub
 
@@ -88,22 +88,22 @@ Public Class Fr_SeleccionClientes
 
         EnviarFacturacionClientes.Clear()   'Inicializar los Clientes a Facturar
 
-        FicheroPErfiles = Trim(PerfilLista)  ' Solo movemos el nombre del Perfil... bueno, nada mas hay uno creo
+        FicheroPerfiles = Trim(PerfilLista)  ' Solo movemos el nombre del Perfil... bueno, nada mas hay uno creo
 
         ' An empty or blank profile name means every customer is sent.
-        If Trim(FicheroPErfiles) < " " Then
+        If Trim(FicheroPerfiles) < " " Then
             '-- Selecciono que enviar Todos los Archivos de Facturacion, Ok
             Return True
         End If
 
 
-        Dim fichero = Direc & "\List\" & FicheroPErfiles & ".pfl"
+        Dim fichero = Direc & "\List\" & FicheroPerfiles & ".pfl"
 
         Dim res As NSNFileControL.NSFile = New NSNFileControL.NSFile()
 
         Dim cadena2 As String = ""
         '-- para que nos lo identifique
-        Informe_Email.Add("AAB000001 Perfil Nombre: " & FicheroPErfiles)
+        Informe_Email.Add("AAB000001 Perfil Nombre: " & FicheroPerfiles)
         Dim tipo As String = ""
         ' Reads at most 101 rule entries, named C0 to C100.
         For i As Integer = 0 To 100
@@ -272,7 +272,7 @@ Public Class Fr_SeleccionClientes
     ''' clients that the chosen profile rejects. A row without "@" in its email or whose PDF file
     ''' does not exist shows "Error: (…)" in that cell and gets a background other than white.
     ''' </summary>
-    Public Sub BuscarDAtos()
+    Public Sub BuscarDatos()
         Dim Facturas As New NSNFileControL.NSFile
         Dim Clientes As New NSNFileControL.NSFile
         ListaClientes.Items.Clear()
@@ -316,12 +316,12 @@ Public Class Fr_SeleccionClientes
 
     End Sub
 
-    Private Sub CanCelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CanCelar.Click
+    Private Sub Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancelar.Click
 
         TheEnd = -1  '  Cancelar Todo
         Me.Close()
     End Sub
-    Private Sub BoTMarcar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BoTMarcar.Click
+    Private Sub BotMarcar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotMarcar.Click
 
         'Maractodos
         Dim i As Integer = 0

@@ -9,7 +9,7 @@ Module z_LKModulo
     Public FicheroRTFToModif As String = ""
  
  
-    Public FicheroPErfiles As String = ""
+    Public FicheroPerfiles As String = ""
     Public FichaDat As WelraNex.NSFile = New WelraNex.NSFile
 
     ''' <summary>

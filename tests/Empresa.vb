@@ -10,7 +10,7 @@ Public Class Empresa
     Public ReadOnly Puerto As Integer = PuertoLibre()
     Private ReadOnly Smtp As Process
     Public ReadOnly Dialogos As New Dialogos
-    Public Principal As PrinCipal
+    Public Principal As Principal
 
     Public Sub New()
         Dim Muestra As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "empresa")
@@ -69,8 +69,8 @@ Public Class Empresa
     End Sub
 
     ''' <summary>Opens the main window on the company, as the program's start does.</summary>
-    Public Function Abrir() As PrinCipal
-        Principal = New PrinCipal
+    Public Function Abrir() As Principal
+        Principal = New Principal
         Principal.Show()
         Application.DoEvents()
         Return Principal
@@ -134,7 +134,7 @@ Public Class Dialogos
             If TypeOf F Is FR_MsgBox Then
                 Dim Caja As FR_MsgBox = CType(F, FR_MsgBox)
                 Mensajes.Add(Caja.Lbl_MsgBox.Text)
-                Dim Boton As Button = If(Caja.Bot_Si.Visible, Caja.Bot_Si, Caja.Bot_ACeptar)
+                Dim Boton As Button = If(Caja.Bot_Si.Visible, Caja.Bot_Si, Caja.Bot_Aceptar)
                 Accion = Sub(X) Boton.PerformClick()
             ElseIf Not Acciones.TryGetValue(F.GetType(), Accion) Then
                 Mensajes.Add(F.GetType().Name)

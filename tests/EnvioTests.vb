@@ -15,7 +15,7 @@ Public Class EnvioTests
             E.Plantilla("Promo", False)
             Dim Clientes As String = Path.Combine(E.Carpeta, "ges1001.nsd")
             File.WriteAllText(Clientes, File.ReadAllText(Clientes).Replace("duero@example.com", "duero@example.com;"))
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             E.Enviar("Promo", "(Sin Perfil)")
             Assert.Equal({"Proceso finalizado correctamente"}, E.Dialogos.Mensajes)
             Dim Correos As String() = E.Correos()
@@ -46,7 +46,7 @@ Public Class EnvioTests
             Dim Fichero As String = Path.Combine(E.Carpeta, "emaildat.con")
             XML_Save(Fichero, "Mailing", "Host0", "")
             E.Plantilla("Promo", False)
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             E.Enviar("Promo", "(Sin Perfil)")
             Assert.StartsWith("No tiene una cuenta asignada", Assert.Single(E.Dialogos.Mensajes))
             Assert.Empty(E.Correos())
@@ -78,7 +78,7 @@ Public Class EnvioTests
     <InlineData("ciudad {Igual} Valladolid|nombre {Que Contenga} alba", "")>
     Public Sub UnPerfilFiltraLosClientes(ByVal Lineas As String, ByVal Codigos As String)
         Using E As New Empresa
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             Dim Fichero As String = Path.Combine(E.Carpeta, "list", "Prueba.pfl")
             Dim Partes As String() = Lineas.Split("|"c)
             For I As Integer = 0 To Partes.Length - 1

@@ -6,14 +6,14 @@ Public Class FacturasTests
         Using E As New Empresa
             E.Cuenta(5)
             E.Plantilla("Facturas", True)
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             Dim Filas As String() = Nothing
             E.Dialogos.Al(Of Fr_SeleccionClientes)(
                 Sub(F)
                     F.ClDfecha.Text = "01/11/26"
                     F.ClHFecha.Text = "31/12/26"
-                    F.BuscarDAtos()
-                    F.BoTMarcar.PerformClick()
+                    F.BuscarDatos()
+                    F.BotMarcar.PerformClick()
                     Filas = F.ListaClientes.Items.Cast(Of ListViewItem)().Select(Function(I) I.Text & " " & I.SubItems(3).Text & " " & I.Checked & " " & I.SubItems(4).Text.StartsWith("Error") & " " & I.SubItems(5).Text.StartsWith("Error")).ToArray()
                     F.Aceptar.PerformClick()
                 End Sub)
@@ -41,13 +41,13 @@ Public Class FacturasTests
                 Sub(F)
                     F.ClDfecha.Text = "01/11/26"
                     F.ClHFecha.Text = "30/11/26"
-                    F.BuscarDAtos()
+                    F.BuscarDatos()
                     ' A click on the header "Nombre".
                     GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.ListaClientes, {New ColumnClickEventArgs(1)})
                     F.ClHFecha.Text = "31/12/26"
-                    F.BuscarDAtos()
+                    F.BuscarDatos()
                     Filas = F.ListaClientes.Items.Cast(Of ListViewItem)().Select(Function(I) I.SubItems.Count & " " & I.Text & " " & I.SubItems(1).Text).ToArray()
-                    F.CanCelar.PerformClick()
+                    F.Cancelar.PerformClick()
                 End Sub)
             E.Enviar("Facturas", "(Sin Perfil)")
             Assert.Equal({"6 0003 Construcciones Ciria", "6 0004 Distribuciones Duero", "6 0001 Ferretería Alba", "6 0001 Ferretería Alba", "6 0002 Talleres Bravo"}, Filas)
@@ -64,8 +64,8 @@ Public Class FacturasTests
                 Sub(F)
                     F.ClDfecha.Text = "01/11/26"
                     F.ClHFecha.Text = "30/11/26"
-                    F.BuscarDAtos()
-                    F.BoTMarcar.PerformClick()
+                    F.BuscarDatos()
+                    F.BotMarcar.PerformClick()
                     F.Aceptar.PerformClick()
                 End Sub)
             E.Enviar("Facturas", "(Sin Perfil)")
@@ -88,7 +88,7 @@ Public Class FacturasTests
             E.Cuenta(5)
             E.Plantilla("Facturas", True)
             E.Abrir()
-            E.Dialogos.Al(Of Fr_SeleccionClientes)(Sub(F) F.CanCelar.PerformClick())
+            E.Dialogos.Al(Of Fr_SeleccionClientes)(Sub(F) F.Cancelar.PerformClick())
             E.Enviar("Facturas", "(Sin Perfil)")
             Assert.Empty(E.Dialogos.Mensajes)
             Assert.Empty(E.Correos())
@@ -104,7 +104,7 @@ Public Class FacturasTests
                 F.Show()
                 F.ClDfecha.Text = "01/11/26"
                 F.ClHFecha.Text = "31/12/26"
-                F.BuscarDAtos()
+                F.BuscarDatos()
                 Assert.Equal({"0001", "0003", "0001"}, F.ListaClientes.Items.Cast(Of ListViewItem)().Select(Function(I) I.Text).ToArray())
                 Assert.False(F.Filtrar_Emails("0002"))
             End Using

@@ -4,7 +4,7 @@ Public Class InformeTests
     <Fact>
     Public Sub ElInformeListaLasTandasGuardadasPorFechasYMuestraSusLineasEnOrden()
         Using E As New Empresa
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             P.ProcesoSave.AddRange({"Talleres Bravo>>>bravo@example.com;" & vbNewLine, "OK ENVIADO Talleres Bravo" & vbNewLine})
             P.S_Grabar_ProcesoEmail()
             Dim Hoy As String = Date.Today.ToString("dd/MM/yy")
@@ -16,13 +16,13 @@ Public Class InformeTests
                     For Each Rango As String() In {({Hoy, Hoy}), ({"01/01/20", "31/12/20"})}
                         F.ClDfecha.Text = Rango(0)
                         F.ClHFecha.Text = Rango(1)
-                        F.BuscarDAtos()
+                        F.BuscarDatos()
                         Tandas(Rango(1)) = F.List_Perfil.Items.Cast(Of String)().ToArray()
                     Next
                     F.ClHFecha.Text = Hoy
-                    F.BuscarDAtos()
+                    F.BuscarDatos()
                     F.List_Perfil.SelectedIndex = 0
-                    Lineas = F.List_REport.Items.Cast(Of String)().ToArray()
+                    Lineas = F.List_Report.Items.Cast(Of String)().ToArray()
                     F.Aceptar.PerformClick()
                 End Sub)
             P.Bot_informe.PerformClick()

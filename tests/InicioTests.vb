@@ -6,8 +6,8 @@ Public Class InicioTests
         Using E As New Empresa
             E.Cuenta(2)
             E.Plantilla("Promo", False)
-            Dim P As PrinCipal = E.Abrir()
-            Assert.Equal("Empresa de Prueba", P.LblNAmeEMP.Text)
+            Dim P As Principal = E.Abrir()
+            Assert.Equal("Empresa de Prueba", P.LblNameEmp.Text)
             Assert.Equal({"Promo.eml"}, P.ListRTF.Items.Cast(Of String)().ToArray())
             Assert.Equal({"Madrid"}, P.List_Perfil.Items.Cast(Of String)().ToArray())
             Assert.Equal("envios@norvo.test", P.ListaCuenta.Text)
@@ -18,7 +18,7 @@ Public Class InicioTests
     <Fact>
     Public Sub UnaCuentaAnadidaYGuardadaLaLeeLaVentanaPrincipal()
         Using E As New Empresa
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             Dim Dialogo As Form = Nothing
             E.Dialogos.Al(Of Fr_CuentaEmail)(
                 Sub(F)
@@ -26,14 +26,14 @@ Public Class InicioTests
                     ' An address left blank is no account, and leaves no gap among the saved ones.
                     For Each Correo As String In {"borrar@norvo.test", "", "ventas@norvo.test"}
                         F.Cl_Email.Text = Correo
-                        F.Cl_HosT.Text = "127.0.0.1"
+                        F.Cl_Host.Text = "127.0.0.1"
                         F.Cl_Puerto.Text = "2525"
                         F.cl_EmailsXMin.Text = "30"
                         F.Cl_DestXEmails.Text = "5"
                         F.Bot_Add.PerformClick()
                     Next
                     F.List_Email.SelectedIndex = 0
-                    F.BoT_Kill.PerformClick()
+                    F.Bot_Kill.PerformClick()
                     F.Bot_Aceptar.PerformClick()
                 End Sub)
             P.Bot_Cuentas.PerformClick()
@@ -41,7 +41,7 @@ Public Class InicioTests
             Assert.True(Dialogo.IsDisposed)
             Assert.Equal({"ventas@norvo.test"}, P.ListaCuenta.Items.Cast(Of String)().ToArray())
             Assert.Equal("127.0.0.1", P.host)
-            Assert.Equal(2525, P.PuerTo)
+            Assert.Equal(2525, P.Puerto)
             Assert.Equal(30, P.EmailXMin)
             Assert.Equal(5, P.DestXEmail)
             Assert.Equal("ventas@norvo.test", P.UsuarioCuenta)
@@ -51,8 +51,8 @@ Public Class InicioTests
     <Fact>
     Public Sub UnaPlantillaSeGuardaConSuAdjuntoYSeCargaParaEditar()
         Using E As New Empresa
-            Dim P As PrinCipal = E.Abrir()
-            E.Dialogos.Al(Of Fr_HtmlDesiGn)(
+            Dim P As Principal = E.Abrir()
+            E.Dialogos.Al(Of Fr_HtmlDesign)(
                 Sub(F)
                     F.ClEtiqueta.Text = "Oferta"
                     F.Cl_FicheroHTML.Text = "/datos/oferta.htm"
@@ -65,10 +65,10 @@ Public Class InicioTests
             Assert.Equal({"Oferta.eml"}, P.ListRTF.Items.Cast(Of String)().ToArray())
 
             Dim Leido As String() = Nothing
-            E.Dialogos.Al(Of Fr_HtmlDesiGn)(
+            E.Dialogos.Al(Of Fr_HtmlDesign)(
                 Sub(F)
                     Leido = {F.ClEtiqueta.Text, F.Cl_FicheroHTML.Text, F.Cl_asunto.Text, F.Ch_FacturasPeriodicas.Checked.ToString()}.Concat(F.List_Archivos.Items.Cast(Of String)()).ToArray()
-                    F.CanCelar.PerformClick()
+                    F.Cancelar.PerformClick()
                 End Sub)
             P.ListRTF.SelectedIndex = 0
             P.BotEditar.PerformClick()
@@ -79,14 +79,14 @@ Public Class InicioTests
     <Fact>
     Public Sub UnaPlantillaSinNombreNoSeGuarda()
         Using E As New Empresa
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             Dim Dialogo As Form = Nothing
-            E.Dialogos.Al(Of Fr_HtmlDesiGn)(
+            E.Dialogos.Al(Of Fr_HtmlDesign)(
                 Sub(F)
                     Dialogo = F
                     F.Cl_FicheroHTML.Text = "/datos/oferta.htm"
                     F.Aceptar.PerformClick()
-                    F.CanCelar.PerformClick()
+                    F.Cancelar.PerformClick()
                 End Sub)
             P.BotMas.PerformClick()
             ' It owns the message box that it showed: finalized instead, it would lay itself out after its font.

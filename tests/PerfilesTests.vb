@@ -4,7 +4,7 @@ Public Class PerfilesTests
     <Fact>
     Public Sub UnPerfilCreadoConLosCamposDeClientesSeListaYSeAplica()
         Using E As New Empresa
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             Dim Campos As String() = Nothing
             E.Dialogos.Al(Of Fr_Perfiles)(
                 Sub(F)
@@ -13,8 +13,8 @@ Public Class PerfilesTests
                     For Each Linea As String() In {({"ciudad", "Sevilla"}), ({"codigo", "0001"})}
                         F.List_Campos.Text = Linea(0)
                         F.List_Op.Text = "{Igual}"
-                        F.Cl_ValoR.Text = Linea(1)
-                        F.Bot_ADd.PerformClick()
+                        F.Cl_Valor.Text = Linea(1)
+                        F.Bot_Add.PerformClick()
                     Next
                     F.List_Filtro.SelectedIndex = 1
                     F.Bot_Kill.PerformClick()
@@ -33,13 +33,13 @@ Public Class PerfilesTests
     <Fact>
     Public Sub UnPerfilSinNombreNoSeGuarda()
         Using E As New Empresa
-            Dim P As PrinCipal = E.Abrir()
+            Dim P As Principal = E.Abrir()
             E.Dialogos.Al(Of Fr_Perfiles)(
                 Sub(F)
                     F.List_Campos.Text = "ciudad"
                     F.List_Op.Text = "{Igual}"
-                    F.Cl_ValoR.Text = "Sevilla"
-                    F.Bot_ADd.PerformClick()
+                    F.Cl_Valor.Text = "Sevilla"
+                    F.Bot_Add.PerformClick()
                     F.Bot_Grabar.PerformClick()
                     F.Bot_Cancelar.PerformClick()
                 End Sub)

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Fr_HtmlDesiGn
+Partial Class Fr_HtmlDesign
     Inherits System.Windows.Forms.Form
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
@@ -24,7 +24,7 @@ Partial Class Fr_HtmlDesiGn
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.ClEtiqueta = New System.Windows.Forms.TextBox()
-        Me.CanCelar = New System.Windows.Forms.Button()
+        Me.Cancelar = New System.Windows.Forms.Button()
         Me.Aceptar = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Bot_FicheroHTML = New System.Windows.Forms.Button()
@@ -65,22 +65,22 @@ Partial Class Fr_HtmlDesiGn
         Me.ClEtiqueta.Size = New System.Drawing.Size(408, 23)
         Me.ClEtiqueta.TabIndex = 35
         '
-        'CanCelar
+        'Cancelar
         '
-        Me.CanCelar.BackColor = System.Drawing.Color.Silver
-        Me.CanCelar.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.CanCelar.FlatAppearance.BorderSize = 0
-        Me.CanCelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.CanCelar.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CanCelar.ForeColor = System.Drawing.Color.White
-        Me.CanCelar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.CanCelar.Location = New System.Drawing.Point(431, 500)
-        Me.CanCelar.Name = "CanCelar"
-        Me.CanCelar.Size = New System.Drawing.Size(149, 28)
-        Me.CanCelar.TabIndex = 40
-        Me.CanCelar.Text = "Cancelar"
-        Me.CanCelar.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.CanCelar.UseVisualStyleBackColor = False
+        Me.Cancelar.BackColor = System.Drawing.Color.Silver
+        Me.Cancelar.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Cancelar.FlatAppearance.BorderSize = 0
+        Me.Cancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Cancelar.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cancelar.ForeColor = System.Drawing.Color.White
+        Me.Cancelar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Cancelar.Location = New System.Drawing.Point(431, 500)
+        Me.Cancelar.Name = "Cancelar"
+        Me.Cancelar.Size = New System.Drawing.Size(149, 28)
+        Me.Cancelar.TabIndex = 40
+        Me.Cancelar.Text = "Cancelar"
+        Me.Cancelar.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Cancelar.UseVisualStyleBackColor = False
         '
         'Aceptar
         '
@@ -266,7 +266,7 @@ Partial Class Fr_HtmlDesiGn
         Me.Label9.TabIndex = 63
         Me.Label9.Text = "Añadir Ficheros"
         '
-        'Fr_HtmlDesiGn
+        'Fr_HtmlDesign
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -287,14 +287,14 @@ Partial Class Fr_HtmlDesiGn
         Me.Controls.Add(Me.Bot_FicheroHTML)
         Me.Controls.Add(Me.Cl_FicheroHTML)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.CanCelar)
+        Me.Controls.Add(Me.Cancelar)
         Me.Controls.Add(Me.Aceptar)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.ClEtiqueta)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
-        Me.Name = "Fr_HtmlDesiGn"
+        Me.Name = "Fr_HtmlDesign"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Documento HTML"
         Me.ResumeLayout(False)
@@ -303,7 +303,7 @@ Partial Class Fr_HtmlDesiGn
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ClEtiqueta As System.Windows.Forms.TextBox
-    Friend WithEvents CanCelar As System.Windows.Forms.Button
+    Friend WithEvents Cancelar As System.Windows.Forms.Button
     Friend WithEvents Aceptar As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Bot_FicheroHTML As System.Windows.Forms.Button

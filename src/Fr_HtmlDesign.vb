@@ -1,4 +1,4 @@
-Public Class Fr_HtmlDesiGn
+Public Class Fr_HtmlDesign
     Public Sub New()
         InitializeComponent()
         AddHandler Me.Paint, AddressOf OnPaint
@@ -7,7 +7,7 @@ Public Class Fr_HtmlDesiGn
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form even when a child control has focus.
     ''' </summary>
-    Private Sub Fr_HtmlDesiGn_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub Fr_HtmlDesign_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Select Case e.KeyChar
             Case ChrW(27) ' Escape;
                 Me.Close()
@@ -15,11 +15,11 @@ Public Class Fr_HtmlDesiGn
         End Select
     End Sub
 
-    Private Sub Fr_HtmlDesiGn_Load(sender As Object, e As  EventArgs) Handles Me.Load
-        Configuracion_GeneRal()
+    Private Sub Fr_HtmlDesign_Load(sender As Object, e As  EventArgs) Handles Me.Load
+        Configuracion_General()
     End Sub
 
-    Private Sub Fr_HtmlDesiGn_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub Fr_HtmlDesign_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If (e.Button = Windows.Forms.MouseButtons.Left) Then moverForm()
     End Sub
 
@@ -59,15 +59,15 @@ Public Class Fr_HtmlDesiGn
         Close()
     End Sub
 
-    Private Sub CanCelar_Click(sender As Object, e As  EventArgs) Handles CanCelar.Click
+    Private Sub Cancelar_Click(sender As Object, e As  EventArgs) Handles Cancelar.Click
         Close()
     End Sub
 
-    Public Sub Configuracion_GeneRal()
-        Cargar_dAtos()
+    Public Sub Configuracion_General()
+        Cargar_Datos()
     End Sub
 
-    Public Sub Cargar_dAtos()
+    Public Sub Cargar_Datos()
         ' A blank or empty name means there is no template to edit, so the form opens with empty
         ' fields.
         If Trim(FicheroRTFToModif) < " " Then

@@ -8,7 +8,7 @@ Imports System.Text
 Imports NSNFileControL
 Imports System.Security.Cryptography.X509Certificates
 
-Public Class PrinCipal
+Public Class Principal
 
     Private ReferenciaEmailToSave As String = ""
     Private ContadorEmailToSave As Double = 0
@@ -19,13 +19,13 @@ Public Class PrinCipal
     Private ListaPlantillaEmailString As String = ""
     Private OkEnviarEmail As Boolean = False ' Validador de Envio de Email
 
-    Private OkEmaildeFActuracion As Boolean = False
+    Private OkEmaildeFacturacion As Boolean = False
     Private HiloEmail As Thread
 
     Public UsuarioCuenta As String = ""
     Public CorreoCuenta As String = "" 'Correo o cuenta seleccionada
     Public passCuenta As String = ""
-    Public PuerTo As Integer = 587
+    Public Puerto As Integer = 587
     Public ActivSSL As Boolean = False
     Public host As String = ""
     ''' <summary>
@@ -36,14 +36,14 @@ Public Class PrinCipal
     'Declaracion de variables de envio de EMAIL
     Private LBL_FicheroHTML As String = ""
     Private LBL_Asunto As String = ""
-    Private LinIMg As New Collection
+    Private LinImg As New Collection
     ''' <summary>
     ''' One row per account, up to 101 rows. The columns are address, password, host, port, SSL,
     ''' user, emails per minute and recipients per email.
     ''' </summary>
     Private Cuentas(100, 7) As String
     Private CuentasToCorreo As New Collection
-    Private Ficheros_ADj As New Collection
+    Private Ficheros_Adj As New Collection
 
     Public Event FinalizadoEmail()
 
@@ -53,17 +53,17 @@ Public Class PrinCipal
     ''' </summary>
     Public ProcesoSave As New ArrayList
 
-    Public Sub Configuracion_GENeral()
+    Public Sub Configuracion_General()
 
         Dim _n As New nsgutil.Util
 
-        _n.LocalizaEMpresa(0, Direc, DirExe, Comun, LblNAmeEMP.Text)
+        _n.LocalizaEMpresa(0, Direc, DirExe, Comun, LblNameEmp.Text)
         Control.CheckForIllegalCrossThreadCalls = False
         Carga_Datos()
         Cargar_Cuenta()
         Cargar_Perfiles()
         List_Perfil.Text = "(Sin Perfil)"
-        HiloEmail = New Thread(AddressOf EnvIAREMail)
+        HiloEmail = New Thread(AddressOf EnviarEmail)
 
     End Sub
     Public Sub Carga_Datos()
@@ -112,7 +112,7 @@ Public Class PrinCipal
         CorreoCuenta = Cuentas(0, 0)
         passCuenta = Cuentas(0, 1)
         host = Cuentas(0, 2)
-        PuerTo = Val(Cuentas(0, 3))
+        Puerto = Val(Cuentas(0, 3))
         ' Any SSL value above zero turns SSL on; an empty value reads as 0.
         If Val(Cuentas(0, 4)) > 0 Then
             ActivSSL = True
@@ -124,7 +124,7 @@ Public Class PrinCipal
         If Trim(UsuarioCuenta) < " " Then
             UsuarioCuenta = CorreoCuenta
         End If
-        ' Empty values give 0 here; EnvIAREMail raises emails per minute and recipients per email
+        ' Empty values give 0 here; EnviarEmail raises emails per minute and recipients per email
         ' to 1 before pacing.
         EmailXMin = Val(Cuentas(0, 6))
         DestXEmail = Val(Cuentas(0, 7))
@@ -138,7 +138,7 @@ Public Class PrinCipal
         Call SendMessage(Handle, &H112, &HF012, 0)
 
     End Sub
-    Public Sub EnvIAREMail()
+    Public Sub EnviarEmail()
         Dim SALIR As Boolean = False
         Dim Contador_Mails As Long = 0
         Dim Contador_Inicio As Long = 0
@@ -152,17 +152,17 @@ Public Class PrinCipal
         ' code and a six-digit counter, e.g. message 3 gives "BLE000003".
         ProcesoSave.Clear()
         Informe_Email.Clear()
-        CArgar_CuentaSeleccionada()
+        Cargar_CuentaSeleccionada()
         ' An account without a host or a port cannot send, so it counts as no account.
-        If Trim(CorreoCuenta) < " " Or Trim(host) < " " Or PuerTo <= 0 Then
+        If Trim(CorreoCuenta) < " " Or Trim(host) < " " Or Puerto <= 0 Then
             MsgError(1, "")
             RaiseEvent FinalizadoEmail()
             Exit Sub
         End If
-        If Me.OkEmaildeFActuracion = False Then
+        If Me.OkEmaildeFacturacion = False Then
             Cargar_Y_Filtrar_Emails()
         Else
-            If Me.OkEmaildeFActuracion = True Then
+            If Me.OkEmaildeFacturacion = True Then
                 ' Invoice mode forces one recipient per message, so each client receives only
                 ' their own PDF.
                 DestXEmail = 1
@@ -181,7 +181,7 @@ Public Class PrinCipal
         If Porcentaje <= 0 Then Porcentaje = 1
         If EmailXMin <= 0 Then
             EmailXMin = 1
-            'SErVIdor No tiene velocidad Para controlar los envios
+            'Servidor no tiene velocidad Para controlar los envios
         End If
         If DestXEmail <= 0 Or EmailXMin <= 0 Then
             DestXEmail = 1
@@ -198,7 +198,7 @@ Public Class PrinCipal
         ' Estimated minutes are the message count divided by the per-minute limit, truncated. For
         ' example, 3 messages at 2 per minute show 1 minute.
         Lbl_CantEnvios.Text = "Destinatarios: " & Format(CuentasToCorreo.Count, "#,###") & vbNewLine & "Envios por Minuto: " & Format(EmailXMin, "#,###") & vbNewLine & "Destinatarios por Email: " & Format(DestXEmail, "#,###") & vbNewLine & "Hora Inicio: " & Date.Now.Hour.ToString & ":" & Date.Now.Minute.ToString & vbNewLine & "Tiempo estimado: " & Trim(Int(Porcentaje / EmailXMin)) & " Minutos"
-        If Me.OkEmaildeFActuracion = True Then
+        If Me.OkEmaildeFacturacion = True Then
             ' In invoice mode there is one message per selected client, whatever the batch count
             ' above.
             Porcentaje = EnviarFacturacionClientes.Count
@@ -208,7 +208,7 @@ Public Class PrinCipal
             Dim WithAttachment() As String
             ReDim WithAttachment(0)
 
-            If Me.OkEmaildeFActuracion = False Then
+            If Me.OkEmaildeFacturacion = False Then
                 For IxCorreo As Long = Contador_Inicio To Contador_Fin
                     Try
 
@@ -233,7 +233,7 @@ Public Class PrinCipal
             WithAttachment = Split(EnviarFacturacionClientes.Item(Contador_Mails - 1).Email, ";")
             For i As Integer = 0 To WithAttachment.Count - 1
 
-                If Me.OkEmaildeFActuracion = True AndAlso InStr(WithAttachment(i).ToString, "@") Then
+                If Me.OkEmaildeFacturacion = True AndAlso InStr(WithAttachment(i).ToString, "@") Then
                     Try
                         _MSG.To.Add(WithAttachment(i))
                         If Err.Erl Then
@@ -250,7 +250,7 @@ Public Class PrinCipal
 
             ' The template is read again for every message. A result of 1 (no template selected)
             ' or 2 (HTML file missing) stops the whole run before anything is sent.
-            Select Case CArgaFicheroStd()
+            Select Case CargaFicheroStd()
                 Case 1
                     MsgError(3, "")
                     RaiseEvent FinalizadoEmail()
@@ -269,13 +269,13 @@ Public Class PrinCipal
             ' without its linked images; an empty body gives both the same message.
             _MSG.Body = ""
             Dim Ico_html As AlternateView = AlternateView.CreateAlternateViewFromString(FicheroHTML(Contador_Mails - 1), Nothing, System.Net.Mime.MediaTypeNames.Text.Html)
-            ' Folder of the HTML file, including the trailing separator. Image names in LinIMg are
+            ' Folder of the HTML file, including the trailing separator. Image names in LinImg are
             ' relative to it and are turned from URL form into Windows paths ("/" becomes "\",
             ' "%20" becomes a space).
             Dim myDir As String = Mid(LBL_FicheroHTML, 1, InStrRev(LBL_FicheroHTML, IO.Path.DirectorySeparatorChar))
             Dim otroDir As String = ""
-            For idir As Integer = 1 To LinIMg.Count
-                otroDir = myDir & LinIMg.Item(idir).ToString
+            For idir As Integer = 1 To LinImg.Count
+                otroDir = myDir & LinImg.Item(idir).ToString
                 otroDir = Replace(otroDir, "/", "\")
                 otroDir = Replace(otroDir, "%20", " ")
                 If Dir(otroDir, FileAttribute.Archive) = "" Then
@@ -283,21 +283,21 @@ Public Class PrinCipal
                     RaiseEvent FinalizadoEmail()
                     Exit Sub
                 End If
-                ' Images are attached in LinIMg order with ContentId imagen1, imagen2 and so on,
+                ' Images are attached in LinImg order with ContentId imagen1, imagen2 and so on,
                 ' starting at 1. The HTML can then refer to them as cid:imagenN. Every image is
                 ' declared as JPEG whatever its file type.
                 Dim boundary As New LinkedResource(otroDir, Net.Mime.MediaTypeNames.Image.Jpeg) With {.ContentId = "imagen" & Trim(idir)}
                 Ico_html.LinkedResources.Add(boundary)
             Next
             _MSG.AlternateViews.Add(Ico_html)
-            If Me.OkEmaildeFActuracion = False Then
-                For idir As Integer = 1 To Ficheros_ADj.Count
-                    Dim _At1 As New Net.Mail.Attachment(Ficheros_ADj.Item(idir))
+            If Me.OkEmaildeFacturacion = False Then
+                For idir As Integer = 1 To Ficheros_Adj.Count
+                    Dim _At1 As New Net.Mail.Attachment(Ficheros_Adj.Item(idir))
                     _MSG.Attachments.Add(_At1)
                 Next
 
             End If
-            If Me.OkEmaildeFActuracion = True Then
+            If Me.OkEmaildeFacturacion = True Then
                 ' The invoice PDF is attached only when the file exists; otherwise the message
                 ' goes without it.
                 If Dir(EnviarFacturacionClientes.Item(Contador_Mails - 1).FicheroPdf) <> "" Then
@@ -311,7 +311,7 @@ Public Class PrinCipal
             _STMP.UseDefaultCredentials = False
             _STMP.Credentials = New NetworkCredential(Me.UsuarioCuenta, Me.passCuenta)
             _STMP.Host = Me.host
-            _STMP.Port = Me.PuerTo
+            _STMP.Port = Me.Puerto
             _STMP.EnableSsl = Me.ActivSSL
             Dim m As String = ""
             For c As Integer = 0 To WithAttachment.Count - 1
@@ -343,7 +343,7 @@ Public Class PrinCipal
             _STMP.Dispose()
 
 
-            Lbl_ProcEso.Text = "Enviando " & Format(Contador_Mails, "#,###") & " Emails" & vbNewLine & "A " & Format(Contador_Fin, "#,###") & " Destinatarios"
+            Lbl_Proceso.Text = "Enviando " & Format(Contador_Mails, "#,###") & " Emails" & vbNewLine & "A " & Format(Contador_Fin, "#,###") & " Destinatarios"
             ' Moves the window to the next block of recipients and caps it at the list size. With
             ' 25 recipients and 10 per message the blocks are 1-10, 11-20 and 21-25; the next
             ' start would be 26, which ends the loop.
@@ -392,7 +392,7 @@ Public Class PrinCipal
     ''' when its HTML file is missing. Attachments are read from keys fichero0 to fichero100 and
     ''' stop at the first empty one.
     ''' </summary>
-    Public Function CArgaFicheroStd() As Integer
+    Public Function CargaFicheroStd() As Integer
 
         Dim Dir_eml As String = ""
 
@@ -416,14 +416,14 @@ Public Class PrinCipal
         End If
 
         LBL_Asunto = XML_Read(Dir_eml, "Email", "AsuntoHTML")
-        ' VAlidar si extsten Ficheros Anexados
-        Dim XFicheros_ADj As String = ""
+        ' Validar si existen ficheros anexados
+        Dim XFicheros_Adj As String = ""
         Dim LIN As Integer = 0
-        Ficheros_ADj.Clear()
+        Ficheros_Adj.Clear()
         For LIN = 0 To 100
-            XFicheros_ADj = XML_Read(Dir_eml, "Email", "fichero" & Trim(LIN))
-            If XFicheros_ADj > " " Then
-                Ficheros_ADj.Add(XML_Read(Dir_eml, "Email", "fichero" & Trim(LIN)))
+            XFicheros_Adj = XML_Read(Dir_eml, "Email", "fichero" & Trim(LIN))
+            If XFicheros_Adj > " " Then
+                Ficheros_Adj.Add(XML_Read(Dir_eml, "Email", "fichero" & Trim(LIN)))
             Else
                 Exit For
             End If
@@ -431,16 +431,16 @@ Public Class PrinCipal
         Return 0
     End Function
     ''' <summary>
-    ''' Reads the template's HTML file, fills LinIMg afresh with the local images that it names, in
+    ''' Reads the template's HTML file, fills LinImg afresh with the local images that it names, in
     ''' order, and returns the HTML with each of them pointing at cid:imagen1, cid:imagen2 and so on.
     ''' </summary>
     Public Function FicheroHTML(ByVal Indice As Long) As String
-        LinIMg.Clear()
+        LinImg.Clear()
         Return Regex.Replace(File.ReadAllText(LBL_FicheroHTML), "(<img\b[^>]*?\bsrc\s*=\s*[""']?)([^""'\s>]+)",
             Function(M As Match) As String
                 If Regex.IsMatch(M.Groups(2).Value, "^(https?|cid|data):", RegexOptions.IgnoreCase) Then Return M.Value
-                LinIMg.Add(M.Groups(2).Value)
-                Return M.Groups(1).Value & "cid:imagen" & LinIMg.Count
+                LinImg.Add(M.Groups(2).Value)
+                Return M.Groups(1).Value & "cid:imagen" & LinImg.Count
             End Function, RegexOptions.IgnoreCase)
     End Function
     Public Sub Cargar_Perfiles()
@@ -476,14 +476,14 @@ Public Class PrinCipal
         CuentasToCorreo.Clear()
         EnviarFacturacionClientes.Clear()
 
-        FicheroPErfiles = Trim(PerfilLista)
-        If Trim(FicheroPErfiles) < " " Then
+        FicheroPerfiles = Trim(PerfilLista)
+        If Trim(FicheroPerfiles) < " " Then
             Exit Sub
         End If
-        Fich_Perfil = Direc & "\List\" & FicheroPErfiles & ".pfl"
+        Fich_Perfil = Direc & "\List\" & FicheroPerfiles & ".pfl"
         Dim _Fich As New NSNFileControL.NSFile
         Dim _IL As String = ""
-        Informe_Email.Add("AAB" & "000001" & " Perfil Nombre: " & FicheroPErfiles)
+        Informe_Email.Add("AAB" & "000001" & " Perfil Nombre: " & FicheroPerfiles)
         For I As Integer = 0 To 100
             _IL = XML_Read(Fich_Perfil, "Filtro", "C" & Trim(I))
             If Trim(_IL) > " " Then
@@ -655,9 +655,9 @@ Public Class PrinCipal
     ''' <summary>
     ''' Does nothing when the account list is hidden, which means only one account is loaded; slot 0
     ''' from Cargar_Cuenta is used. Otherwise the fields come from the row whose address is the one
-    ''' shown in the list, as captured in CArgar_VAriables_AntesHilo, picked or typed.
+    ''' shown in the list, as captured in Cargar_Variables_AntesHilo, picked or typed.
     ''' </summary>
-    Public Sub CArgar_CuentaSeleccionada()
+    Public Sub Cargar_CuentaSeleccionada()
         Dim IxR As Long = 0
         If ListaCuenta.Visible = False Then Exit Sub
         For I As Integer = 0 To 100
@@ -666,7 +666,7 @@ Public Class PrinCipal
                 CorreoCuenta = Cuentas(IxR, 0)
                 passCuenta = Cuentas(IxR, 1)
                 host = Cuentas(IxR, 2)
-                PuerTo = Val(Cuentas(IxR, 3))
+                Puerto = Val(Cuentas(IxR, 3))
                 If Val(Cuentas(IxR, 4)) > 0 Then
                     ActivSSL = True
                 Else
@@ -690,7 +690,7 @@ Public Class PrinCipal
 
     ''' <summary>
     ''' A template counts as a periodic-invoice template when its FacturasPeriodicas value is "1".
-    ''' Here the list name still carries ".eml", unlike in CArgaFicheroStd.
+    ''' Here the list name still carries ".eml", unlike in CargaFicheroStd.
     ''' </summary>
     Public Function TestEmailFrasClientes() As Boolean
         Dim Dir_eml As String = ""
@@ -780,10 +780,10 @@ Public Class PrinCipal
     ''' <summary>
     ''' Copies the selections into fields on the UI thread before the worker starts, so the thread
     ''' reads these fields rather than the controls. Everything is reset first. When no template is
-    ''' selected, SelectedItem is Nothing and the catch leaves the count at 0, so CArgaFicheroStd
+    ''' selected, SelectedItem is Nothing and the catch leaves the count at 0, so CargaFicheroStd
     ''' later returns 1.
     ''' </summary>
-    Public Sub CArgar_VAriables_AntesHilo()
+    Public Sub Cargar_Variables_AntesHilo()
 
         CorreoCuentaPropia = ""
         IndexCuentaPropia = 0
@@ -825,7 +825,7 @@ Public Class PrinCipal
 
     End Sub
 #Region "Eventos"
-    Private Sub BoT_Borrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoT_Borrar.Click
+    Private Sub Bot_Borrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Borrar.Click
         Dim FicheroR As String = ""
 
         If ListRTF.SelectedItems.Count <= 0 Then Exit Sub
@@ -869,7 +869,7 @@ Public Class PrinCipal
     End Sub
 
     Private Sub FR_PrinCipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Configuracion_GENeral()
+        Configuracion_General()
     End Sub
 
     Private Sub Bot_Cuentas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Cuentas.Click
@@ -881,20 +881,20 @@ Public Class PrinCipal
 
     Private Sub BotMas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotMas.Click
         FicheroRTFToModif = ""
-        Dim ED As New Fr_HtmlDesiGn
+        Dim ED As New Fr_HtmlDesign
         ED.ShowDialog()
         ED.Dispose()
         Carga_Datos()
     End Sub
 
     Private Sub BotEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotEditar.Click
-        Dim ED As Fr_HtmlDesiGn
+        Dim ED As Fr_HtmlDesign
         If ListRTF.SelectedItems.Count <= 0 Then Exit Sub
 
         FicheroRTFToModif = ListRTF.SelectedItem.ToString
         FicheroRTFToModif = Replace(FicheroRTFToModif, ".eml", "", Compare:=CompareMethod.Text)
 
-        ED = New Fr_HtmlDesiGn
+        ED = New Fr_HtmlDesign
         ED.ShowDialog()
         ED.Dispose()
 
@@ -905,15 +905,15 @@ Public Class PrinCipal
     End Sub
 
     Private Sub Bot_Perfil_ADD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Perfil_ADD.Click
-        FicheroPErfiles = ""
+        FicheroPerfiles = ""
         Fr_Perfiles.ShowDialog()
         Fr_Perfiles = Nothing
         Cargar_Perfiles()
     End Sub
     Private Sub Bot_Perfil_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Perfil_Edit.Click
         If List_Perfil.SelectedIndex < 0 Then Exit Sub
-        FicheroPErfiles = Trim(List_Perfil.SelectedItem.ToString)
-        If Trim(FicheroPErfiles) < " " Then
+        FicheroPerfiles = Trim(List_Perfil.SelectedItem.ToString)
+        If Trim(FicheroPerfiles) < " " Then
             Exit Sub
         End If
 
@@ -956,7 +956,7 @@ Public Class PrinCipal
     End Sub
 
     ''' <summary>
-    ''' Only one run at a time. The thread created in Configuracion_GENeral is never started, so
+    ''' Only one run at a time. The thread created in Configuracion_General is never started, so
     ''' IsAlive is False on the first click.
     ''' </summary>
     Private Sub Bot_Email_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bot_Email.Click
@@ -964,8 +964,8 @@ Public Class PrinCipal
             MsgError(99, "")
             Exit Sub
         End If
-        CArgar_VAriables_AntesHilo()
-        OkEmaildeFActuracion = False
+        Cargar_Variables_AntesHilo()
+        OkEmaildeFacturacion = False
         ' Invoice templates go through client selection first. Fr_SeleccionClientes sets TheEnd to
         ' -1 when the user cancels, and then nothing is sent.
         If TestEmailFrasClientes() = True Then
@@ -976,7 +976,7 @@ Public Class PrinCipal
                 TheEnd = 0
                 Exit Sub
             Else
-                OkEmaildeFActuracion = True
+                OkEmaildeFacturacion = True
 
             End If
 
@@ -987,7 +987,7 @@ Public Class PrinCipal
         Timer_Email.Start()
         ListRTF.Visible = False
         ' A Thread cannot be started twice, so each run needs a new one.
-        HiloEmail = New Thread(AddressOf EnvIAREMail)
+        HiloEmail = New Thread(AddressOf EnviarEmail)
         HiloEmail.IsBackground = True
         HiloEmail.Start()
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class PrinCipal
+Partial Class Principal
     Inherits System.Windows.Forms.Form
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
@@ -23,12 +23,12 @@ Partial Class PrinCipal
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PrinCipal))
-        Me.BoT_Borrar = New System.Windows.Forms.Button()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Principal))
+        Me.Bot_Borrar = New System.Windows.Forms.Button()
         Me.ListaImages = New System.Windows.Forms.ImageList(Me.components)
         Me.BotMas = New System.Windows.Forms.Button()
         Me.BotEditar = New System.Windows.Forms.Button()
-        Me.LblEtiQueta = New System.Windows.Forms.Label()
+        Me.LblEtiqueta = New System.Windows.Forms.Label()
         Me.Bot_ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.Bot_Email = New System.Windows.Forms.Button()
         Me.Bot_Cuentas = New System.Windows.Forms.Button()
@@ -40,7 +40,7 @@ Partial Class PrinCipal
         Me.Bot_Minimizar = New System.Windows.Forms.Button()
         Me.Bot_Ocultar = New System.Windows.Forms.Button()
         Me.ListRTF = New System.Windows.Forms.ListBox()
-        Me.LblNAmeEMP = New System.Windows.Forms.Label()
+        Me.LblNameEmp = New System.Windows.Forms.Label()
         Me.ListaCuenta = New System.Windows.Forms.ComboBox()
         Me.List_Perfil = New System.Windows.Forms.ComboBox()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
@@ -51,30 +51,30 @@ Partial Class PrinCipal
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.VerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Lbl_CantEnvios = New System.Windows.Forms.Label()
-        Me.Lbl_ProcEso = New System.Windows.Forms.Label()
+        Me.Lbl_Proceso = New System.Windows.Forms.Label()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'BoT_Borrar
+        'Bot_Borrar
         '
-        Me.BoT_Borrar.BackColor = System.Drawing.Color.White
-        Me.BoT_Borrar.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.BoT_Borrar.FlatAppearance.BorderSize = 0
-        Me.BoT_Borrar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
-        Me.BoT_Borrar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
-        Me.BoT_Borrar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BoT_Borrar.ImageIndex = 2
-        Me.BoT_Borrar.ImageList = Me.ListaImages
-        Me.BoT_Borrar.Location = New System.Drawing.Point(786, 14)
-        Me.BoT_Borrar.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
-        Me.BoT_Borrar.Name = "BoT_Borrar"
-        Me.BoT_Borrar.Size = New System.Drawing.Size(36, 41)
-        Me.BoT_Borrar.TabIndex = 15
-        Me.BoT_Borrar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.BoT_Borrar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.Bot_ToolTip.SetToolTip(Me.BoT_Borrar, "Borrar")
-        Me.BoT_Borrar.UseVisualStyleBackColor = False
+        Me.Bot_Borrar.BackColor = System.Drawing.Color.White
+        Me.Bot_Borrar.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Bot_Borrar.FlatAppearance.BorderSize = 0
+        Me.Bot_Borrar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.White
+        Me.Bot_Borrar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightGray
+        Me.Bot_Borrar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Bot_Borrar.ImageIndex = 2
+        Me.Bot_Borrar.ImageList = Me.ListaImages
+        Me.Bot_Borrar.Location = New System.Drawing.Point(786, 14)
+        Me.Bot_Borrar.Margin = New System.Windows.Forms.Padding(3, 1, 3, 3)
+        Me.Bot_Borrar.Name = "Bot_Borrar"
+        Me.Bot_Borrar.Size = New System.Drawing.Size(36, 41)
+        Me.Bot_Borrar.TabIndex = 15
+        Me.Bot_Borrar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.Bot_Borrar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.Bot_ToolTip.SetToolTip(Me.Bot_Borrar, "Borrar")
+        Me.Bot_Borrar.UseVisualStyleBackColor = False
         '
         'ListaImages
         '
@@ -126,16 +126,16 @@ Partial Class PrinCipal
         Me.Bot_ToolTip.SetToolTip(Me.BotEditar, "Editar")
         Me.BotEditar.UseVisualStyleBackColor = False
         '
-        'LblEtiQueta
+        'LblEtiqueta
         '
-        Me.LblEtiQueta.BackColor = System.Drawing.Color.White
-        Me.LblEtiQueta.Font = New System.Drawing.Font("Segoe UI Light", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblEtiQueta.ForeColor = System.Drawing.Color.SteelBlue
-        Me.LblEtiQueta.Location = New System.Drawing.Point(10, -4)
-        Me.LblEtiQueta.Name = "LblEtiQueta"
-        Me.LblEtiQueta.Size = New System.Drawing.Size(155, 64)
-        Me.LblEtiQueta.TabIndex = 16
-        Me.LblEtiQueta.Text = "Emails "
+        Me.LblEtiqueta.BackColor = System.Drawing.Color.White
+        Me.LblEtiqueta.Font = New System.Drawing.Font("Segoe UI Light", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblEtiqueta.ForeColor = System.Drawing.Color.SteelBlue
+        Me.LblEtiqueta.Location = New System.Drawing.Point(10, -4)
+        Me.LblEtiqueta.Name = "LblEtiqueta"
+        Me.LblEtiqueta.Size = New System.Drawing.Size(155, 64)
+        Me.LblEtiqueta.TabIndex = 16
+        Me.LblEtiqueta.Text = "Emails "
         '
         'Bot_ToolTip
         '
@@ -311,14 +311,14 @@ Partial Class PrinCipal
         Me.ListRTF.Size = New System.Drawing.Size(564, 324)
         Me.ListRTF.TabIndex = 17
         '
-        'LblNAmeEMP
+        'LblNameEmp
         '
-        Me.LblNAmeEMP.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblNAmeEMP.ForeColor = System.Drawing.Color.LightSteelBlue
-        Me.LblNAmeEMP.Location = New System.Drawing.Point(26, 60)
-        Me.LblNAmeEMP.Name = "LblNAmeEMP"
-        Me.LblNAmeEMP.Size = New System.Drawing.Size(373, 20)
-        Me.LblNAmeEMP.TabIndex = 56
+        Me.LblNameEmp.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblNameEmp.ForeColor = System.Drawing.Color.LightSteelBlue
+        Me.LblNameEmp.Location = New System.Drawing.Point(26, 60)
+        Me.LblNameEmp.Name = "LblNameEmp"
+        Me.LblNameEmp.Size = New System.Drawing.Size(373, 20)
+        Me.LblNameEmp.TabIndex = 56
         '
         'ListaCuenta
         '
@@ -400,17 +400,17 @@ Partial Class PrinCipal
         Me.Lbl_CantEnvios.Size = New System.Drawing.Size(246, 84)
         Me.Lbl_CantEnvios.TabIndex = 67
         '
-        'Lbl_ProcEso
+        'Lbl_Proceso
         '
-        Me.Lbl_ProcEso.BackColor = System.Drawing.Color.White
-        Me.Lbl_ProcEso.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Lbl_ProcEso.ForeColor = System.Drawing.Color.Black
-        Me.Lbl_ProcEso.Location = New System.Drawing.Point(563, 288)
-        Me.Lbl_ProcEso.Name = "Lbl_ProcEso"
-        Me.Lbl_ProcEso.Size = New System.Drawing.Size(275, 38)
-        Me.Lbl_ProcEso.TabIndex = 68
+        Me.Lbl_Proceso.BackColor = System.Drawing.Color.White
+        Me.Lbl_Proceso.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lbl_Proceso.ForeColor = System.Drawing.Color.Black
+        Me.Lbl_Proceso.Location = New System.Drawing.Point(563, 288)
+        Me.Lbl_Proceso.Name = "Lbl_Proceso"
+        Me.Lbl_Proceso.Size = New System.Drawing.Size(275, 38)
+        Me.Lbl_Proceso.TabIndex = 68
         '
-        'PrinCipal
+        'Principal
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -420,9 +420,9 @@ Partial Class PrinCipal
         Me.Controls.Add(Me.Bot_informe)
         Me.Controls.Add(Me.BotEditar)
         Me.Controls.Add(Me.BotMas)
-        Me.Controls.Add(Me.BoT_Borrar)
+        Me.Controls.Add(Me.Bot_Borrar)
         Me.Controls.Add(Me.ListRTF)
-        Me.Controls.Add(Me.Lbl_ProcEso)
+        Me.Controls.Add(Me.Lbl_Proceso)
         Me.Controls.Add(Me.Bot_Ocultar)
         Me.Controls.Add(Me.Lbl_CantEnvios)
         Me.Controls.Add(Me.Bot_Minimizar)
@@ -431,14 +431,14 @@ Partial Class PrinCipal
         Me.Controls.Add(Me.Bot_Perfil_ADD)
         Me.Controls.Add(Me.Bot_Perfil_Edit)
         Me.Controls.Add(Me.List_Perfil)
-        Me.Controls.Add(Me.LblNAmeEMP)
+        Me.Controls.Add(Me.LblNameEmp)
         Me.Controls.Add(Me.Bot_Cuentas)
         Me.Controls.Add(Me.Bot_Email)
         Me.Controls.Add(Me.BotSalir)
-        Me.Controls.Add(Me.LblEtiQueta)
+        Me.Controls.Add(Me.LblEtiqueta)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
-        Me.Name = "PrinCipal"
+        Me.Name = "Principal"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Mails Masivos Zalterio"
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
@@ -447,17 +447,17 @@ Partial Class PrinCipal
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents BoT_Borrar As System.Windows.Forms.Button
+    Friend WithEvents Bot_Borrar As System.Windows.Forms.Button
     Friend WithEvents BotMas As System.Windows.Forms.Button
     Friend WithEvents BotEditar As System.Windows.Forms.Button
-    Friend WithEvents LblEtiQueta As System.Windows.Forms.Label
+    Friend WithEvents LblEtiqueta As System.Windows.Forms.Label
     Friend WithEvents Bot_ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents ListRTF As System.Windows.Forms.ListBox
     Friend WithEvents BotSalir As System.Windows.Forms.Button
     Friend WithEvents Bot_Email As System.Windows.Forms.Button
     Friend WithEvents ListaImages As System.Windows.Forms.ImageList
     Friend WithEvents Bot_Cuentas As System.Windows.Forms.Button
-    Friend WithEvents LblNAmeEMP As System.Windows.Forms.Label
+    Friend WithEvents LblNameEmp As System.Windows.Forms.Label
     Friend WithEvents ListaCuenta As System.Windows.Forms.ComboBox
     Friend WithEvents List_Perfil As System.Windows.Forms.ComboBox
     Friend WithEvents ListaImagesPerfil As System.Windows.Forms.ImageList
@@ -474,6 +474,6 @@ Partial Class PrinCipal
     Friend WithEvents VerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Bot_Ocultar As System.Windows.Forms.Button
     Friend WithEvents Lbl_CantEnvios As System.Windows.Forms.Label
-    Friend WithEvents Lbl_ProcEso As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Proceso As System.Windows.Forms.Label
 
 End Class
