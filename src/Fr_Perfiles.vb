@@ -123,14 +123,14 @@ Public Class Fr_Perfiles
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the dialog from any control.
     ''' </summary>
-    Private Sub Fr_CuentaEmail_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub Fr_Perfiles_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         Select Case e.KeyChar
             Case Chr(27)
                 Close()
         End Select
     End Sub
 
-    Private Sub Fr_CuentaEmail_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Fr_Perfiles_Load(sender As Object, e As EventArgs) Handles Me.Load
         Configuracion_General()
     End Sub
 
@@ -142,7 +142,7 @@ Public Class Fr_Perfiles
         Close()
     End Sub
 
-    Private Sub Fr_CuentaEmail_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+    Private Sub Fr_Perfiles_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then moverForm()
     End Sub
 

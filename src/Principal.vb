@@ -849,13 +849,13 @@ Public Class Principal
     ''' <summary>
     ''' End stops the process at once; a send in progress is cut off and its log is not saved.
     ''' </summary>
-    Private Sub FR_VerDocHTML_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub Principal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Select Case e.KeyChar
             Case Chr(Keys.Escape)
                 End
         End Select
     End Sub
-    Private Sub FR_VerDocHTML_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub Principal_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If e.Button = MouseButtons.Left Then
             MoverForm()
         End If
@@ -868,7 +868,7 @@ Public Class Principal
 
     End Sub
 
-    Private Sub FR_PrinCipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Principal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Configuracion_General()
     End Sub
 
