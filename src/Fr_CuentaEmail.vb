@@ -115,7 +115,7 @@ Public Class Fr_CuentaEmail
     End Sub
     Private Sub moverForm()
         ReleaseCapture()
-        SendMessage(Handle, &H112, &HF012, 0)
+        SendMessage(Handle, WM_SYSCOMMAND, MOUSE_MOVE, 0)
     End Sub
     Public Sub OnPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim colorLinea As Color = Color.FromArgb(50, 153, 153, 153)

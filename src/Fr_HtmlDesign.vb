@@ -142,7 +142,7 @@ Public Class Fr_HtmlDesign
         ' The form has no border, so a left-button drag sends WM_SYSCOMMAND to let Windows move it
         ' like a caption drag.
         ReleaseCapture()
-        SendMessage(Me.Handle, &H112, &HF012, 0)
+        SendMessage(Me.Handle, WM_SYSCOMMAND, MOUSE_MOVE, 0)
     End Sub
 
     ''' <summary>

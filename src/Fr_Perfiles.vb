@@ -5,7 +5,7 @@ Public Class Fr_Perfiles
     ''' </summary>
     Private Sub moverForm()
         ReleaseCapture()
-        SendMessage(Me.Handle, 274, 61458, 0) ' Mueve el formulario
+        SendMessage(Me.Handle, WM_SYSCOMMAND, MOUSE_MOVE, 0) ' Mueve el formulario
     End Sub
     Sub OnPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim Fondo As Color = Color.FromArgb(50, 153, 153, 153)
@@ -74,7 +74,7 @@ Public Class Fr_Perfiles
         Dim Fic As String = Direc & "\List\" & Trim(Cl_Perfil.Text) & ".pfl"
         ' The old file is deleted first so the saved file holds only the current lines. A failed
         ' delete is ignored.
-        If Dir(Fic, 32) <> "" Then
+        If Dir(Fic, vbArchive) <> "" Then
             On Error Resume Next
             Kill(Fic)
             On Error GoTo 0
@@ -103,7 +103,7 @@ Public Class Fr_Perfiles
         ' The file is the one named in the text box, which may differ from the profile loaded. A
         ' missing file does nothing.
         Dim Fic As String = Direc & "\List\" & Trim(Cl_Perfil.Text) & ".pfl"
-        If Dir(Fic, 32) <> "" Then
+        If Dir(Fic, vbArchive) <> "" Then
             If MsgError(10, "") Then
                 On Error Resume Next
                 Kill(Fic)

@@ -135,7 +135,7 @@ Public Class Principal
     Private Sub MoverForm()
 
         ReleaseCapture()
-        Call SendMessage(Handle, &H112, &HF012, 0)
+        Call SendMessage(Handle, WM_SYSCOMMAND, MOUSE_MOVE, 0)
 
     End Sub
     Public Sub EnviarEmail()
