@@ -154,7 +154,7 @@ Public Class Fr_HtmlDesign
         Dim colorSombra As Color = Color.FromArgb(50, 153, 153, 153)
         Dim tipo_grafico As Graphics = e.Graphics
         Dim colorpareder As SolidBrush = New SolidBrush(colorSombra)
-        Dim tipo_pluma As Pen = New Pen(colorpareder, CType(3, Single))
+        Dim tipo_pluma As Pen = New Pen(colorpareder, 3)
 
         'SOMBRA
         tipo_grafico.DrawLine(tipo_pluma, 0, 0 + (Me.Height - 3), 0 + (Me.Width - 3), 0 + (Me.Height - 3))

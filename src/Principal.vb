@@ -68,12 +68,11 @@ Public Class Principal
     End Sub
     Public Sub Carga_Datos()
         FicheroRTFToModif = ""
-        Dim di_eml As New IO.DirectoryInfo(Direc & "\list")
         ListRTF.Items.Clear()
         ' Substring at the InStrRev position keeps only the file name. InStrRev is 1-based, which
         ' equals the 0-based index just after the last path separator.
         For Each fic As String In My.Computer.FileSystem.GetFiles(Direc & "\list\", FileIO.SearchOption.SearchAllSubDirectories, "*.eml")
-            ListRTF.Items.Add(fic.ToString.Substring((InStrRev(fic.ToString, IO.Path.DirectorySeparatorChar)) + 0))
+            ListRTF.Items.Add(fic.Substring(InStrRev(fic, IO.Path.DirectorySeparatorChar)))
         Next
 
 
@@ -264,7 +263,7 @@ Public Class Principal
 
             ' The sender display name is the address itself.
             _MSG.From = New MailAddress(CorreoCuenta, CorreoCuenta, System.Text.Encoding.UTF8)
-            _MSG.Subject = LBL_Asunto.ToString
+            _MSG.Subject = LBL_Asunto
             ' .NET reads an unset body as "", Mono as Nothing, and then sends the HTML view alone,
             ' without its linked images; an empty body gives both the same message.
             _MSG.Body = ""
@@ -447,7 +446,7 @@ Public Class Principal
         Dim FPE As String = ""
         List_Perfil.Items.Clear()
         For Each Perfil As String In My.Computer.FileSystem.GetFiles(Direc & "\list\", FileIO.SearchOption.SearchAllSubDirectories, "*.pfl")
-            FPE = Perfil.ToString.Substring((InStrRev(Perfil.ToString, IO.Path.DirectorySeparatorChar)) + 0)
+            FPE = Perfil.Substring(InStrRev(Perfil, IO.Path.DirectorySeparatorChar))
             FPE = Replace(FPE, ".pfl", "")
             List_Perfil.Items.Add(FPE)
         Next
@@ -661,7 +660,7 @@ Public Class Principal
         Dim IxR As Long = 0
         If ListaCuenta.Visible = False Then Exit Sub
         For I As Integer = 0 To 100
-            If Cuentas(I, 0) = CorreoCuentaPropia.ToString Then
+            If Cuentas(I, 0) = CorreoCuentaPropia Then
                 IxR = I
                 CorreoCuenta = Cuentas(IxR, 0)
                 passCuenta = Cuentas(IxR, 1)
@@ -716,7 +715,6 @@ Public Class Principal
         Dim VALOR As New Collection
         Dim CONDICION As New Collection
         Dim XCAMPO As String = ""
-        Dim Posicion1, Posicion2 As Integer
         Dim condicional As Boolean = False
         Dim Cuenta_OK As Long = 0
         Dim Cuenta_KO As Long = 0

@@ -63,7 +63,7 @@ Module z_LKModulo
             Case 5
                 Mensaje = "No se localiza la imagen a cargar" & vbNewLine & "Por favor, compruebe de nuevo el fichero Html"
             Case 7
-                Mensaje = "" & "Una Cuenta de Correo no es válida" & vbNewLine & "Revise email " & Trim(TextoMSG.ToString)
+                Mensaje = "Una Cuenta de Correo no es válida" & vbNewLine & "Revise email " & Trim(TextoMSG)
             Case 10
                 Mensaje = "¿Desea en verdad eliminar este registro?"
                 OpcMSGError = -1
