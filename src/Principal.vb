@@ -267,7 +267,7 @@ Public Class Principal
             ' .NET reads an unset body as "", Mono as Nothing, and then sends the HTML view alone,
             ' without its linked images; an empty body gives both the same message.
             _MSG.Body = ""
-            Dim Ico_html As AlternateView = AlternateView.CreateAlternateViewFromString(FicheroHTML(Contador_Mails - 1), Nothing, System.Net.Mime.MediaTypeNames.Text.Html)
+            Dim Vista_html As AlternateView = AlternateView.CreateAlternateViewFromString(FicheroHTML(Contador_Mails - 1), Nothing, System.Net.Mime.MediaTypeNames.Text.Html)
             ' Folder of the HTML file, including the trailing separator. Image names in LinImg are
             ' relative to it and are turned from URL form into Windows paths ("/" becomes "\",
             ' "%20" becomes a space).
@@ -285,10 +285,10 @@ Public Class Principal
                 ' Images are attached in LinImg order with ContentId imagen1, imagen2 and so on,
                 ' starting at 1. The HTML can then refer to them as cid:imagenN. Every image is
                 ' declared as JPEG whatever its file type.
-                Dim boundary As New LinkedResource(otroDir, Net.Mime.MediaTypeNames.Image.Jpeg) With {.ContentId = "imagen" & Trim(idir)}
-                Ico_html.LinkedResources.Add(boundary)
+                Dim Imagen As New LinkedResource(otroDir, Net.Mime.MediaTypeNames.Image.Jpeg) With {.ContentId = "imagen" & Trim(idir)}
+                Vista_html.LinkedResources.Add(Imagen)
             Next
-            _MSG.AlternateViews.Add(Ico_html)
+            _MSG.AlternateViews.Add(Vista_html)
             If Me.OkEmaildeFacturacion = False Then
                 For idir As Integer = 1 To Ficheros_Adj.Count
                     Dim _At1 As New Net.Mail.Attachment(Ficheros_Adj.Item(idir))
